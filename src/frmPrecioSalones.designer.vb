@@ -1,0 +1,57 @@
+Partial Class frmPrecioSalones
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ct_buscar_n As System.Windows.Forms.TextBox
+    Friend WithEvents ct_buscar_c As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmd_Ayuda As System.Windows.Forms.Button
+    Friend WithEvents Frame4 As System.Windows.Forms.Panel
+    Friend WithEvents lbIdiomas As System.Windows.Forms.ListBox
+    Friend WithEvents fr_Zoom4 As System.Windows.Forms.Button
+    Friend WithEvents fr_Zoom3 As System.Windows.Forms.Button
+    Friend WithEvents fr_Zoom2 As System.Windows.Forms.Button
+    Friend WithEvents fr_Zoom1 As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents fr_cabecera As System.Windows.Forms.Panel
+    Friend WithEvents frAlta As System.Windows.Forms.Panel
+    Friend WithEvents gridProductos As System.Windows.Forms.DataGridView
+    Friend WithEvents Nombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Precio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents codInterno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents seccion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents gridSeleccionados As System.Windows.Forms.DataGridView
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents frGuardar As System.Windows.Forms.Panel
+    Friend WithEvents cmdCancelarDescuento As System.Windows.Forms.Button
+    Friend WithEvents cmdAceptarDescuento As System.Windows.Forms.Button
+    Friend WithEvents txtDescuento As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmdSalirAlta As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents fr_SeparacionH2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents frBusquedas As System.Windows.Forms.Panel
+    Friend WithEvents ImagenTitulo As System.Windows.Forms.Button
+    Friend WithEvents Bandera As System.Windows.Forms.PictureBox
+    Friend WithEvents LblInfo_Zoom2 As System.Windows.Forms.Label
+    Friend WithEvents lblInfo_bandera As System.Windows.Forms.Label
+    Friend WithEvents LblInfo_Zoom1 As System.Windows.Forms.Label
+    Friend WithEvents LblInfo_Zoom4 As System.Windows.Forms.Label
+    Friend WithEvents LblInfo_Zoom3 As System.Windows.Forms.Label
+    Friend WithEvents lblTitulo As System.Windows.Forms.Label
+    Friend WithEvents Panel_tactil_salones As PanelTactil2017.PanelTactil
+    Friend WithEvents panelFamilias As PanelTactil2017.PanelTactil
+    Friend WithEvents lblSalon As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmdContinuar As System.Windows.Forms.Button
+    Friend WithEvents PanelTeclado As System.Windows.Forms.Panel
+    Friend WithEvents bt_8 As System.Windows.Forms.Button
+    Friend WithEvents Button24 As System.Windows.Forms.Button
+    Friend WithEvents bt_9 As System.Windows.Forms.Button
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmPreciosTipoVenta
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button9 As Button
+    Friend WithEvents Button15 As Button
+    Friend WithEvents Bandera As PictureBox
+    Friend WithEvents LblInfo_Zoom2 As Label
+    Friend WithEvents lblInfo_bandera As Label
+    Friend WithEvents LblInfo_Zoom1 As Label
+    Friend WithEvents Button16 As Button
+    Friend WithEvents Button17 As Button
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Button22 As Button
+    Friend WithEvents cmd_Ayuda As Button
+    Friend WithEvents LblInfo_Zoom4 As Label
+    Friend WithEvents Button21 As Button
+    Friend WithEvents lblTitulo As Label
+    Friend WithEvents Button34 As Button
+    Friend WithEvents lblFamilia As Label
+    Friend WithEvents panelFamilias As PanelTactil2017.PanelTactil
+    Friend WithEvents Label2 As Label
+    Friend WithEvents fr_SeparacionH2 As Panel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Button35 As Button
+    Friend WithEvents cmdSalirAlta As Button
+    Friend WithEvents Button36 As Button
+    Friend WithEvents lbIdiomas As ListBox
+    Friend WithEvents fr_Zoom4 As Button
+    Friend WithEvents fr_Zoom3 As Button
+    Friend WithEvents fr_Zoom2 As Button
+    Friend WithEvents fr_Zoom1 As Button
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents fr_cabecera As Panel
+    Friend WithEvents lblSalon As Label
+    Friend WithEvents frAlta As Panel
+    Friend WithEvents PanelTeclado As Panel
+    Friend WithEvents Button23 As Button
+    Friend WithEvents Button29 As Button
+    Friend WithEvents Button30 As Button
+    Friend WithEvents Button31 As Button
+    Friend WithEvents Button12 As Button
+    Friend WithEvents Button8 As Button
+    Friend WithEvents Button7 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents Button18 As Button
+    Friend WithEvents Button19 As Button
+    Friend WithEvents Button20 As Button
+    Friend WithEvents Label9 As Label
+    Friend WithEvents gridProductos As DataGridView
+    Friend WithEvents Nombre As DataGridViewTextBoxColumn
+End Class
