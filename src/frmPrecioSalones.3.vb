@@ -5,15 +5,15 @@ Partial Public Class frmPrecioSalones
 
     Public Sub EscribirTeclado(tecla)
         Dim codigo_tecla As Integer
-        If IsNothing(MiControlActivo) Then
+        If IsNothing(ct_foco) Then
             Exit Sub
         End If
         ' When the whole text is selected, the next key replaces it instead of appending to it.
-        If MiControlActivo.SelectionLength = MiControlActivo.Text.Length Then
-            MiControlActivo.Text = ""
+        If ct_foco.SelectionLength = ct_foco.Text.Length Then
+            ct_foco.Text = ""
         End If
         ' Keys always act at the end of the text, whatever the caret position was.
-        MiControlActivo.SelectionStart = MiControlActivo.Text.Length
+        ct_foco.SelectionStart = ct_foco.Text.Length
         Dim controlTeclado As Button
         controlTeclado = tecla
 
@@ -25,9 +25,9 @@ Partial Public Class frmPrecioSalones
             End If
         Else
             Dim letra_pulsada As Char = controlTeclado.Tag
-            Select Case MiControlActivo.Name
+            Select Case ct_foco.Name
                 Case "Text_codigo"
-                    letra_pulsada = textoNumerico(controlTeclado.Tag, MiControlActivo, 2)
+                    letra_pulsada = textoNumerico(controlTeclado.Tag, ct_foco, 2)
                 Case "ct_buscar_c"
                     letra_pulsada = textoSoloNumeros(controlTeclado.Tag)
             End Select
@@ -37,11 +37,11 @@ Partial Public Class frmPrecioSalones
         ' Any error while editing the text is ignored, so a key press never raises from the
         ' on-screen keyboard.
         On Error Resume Next
-        If MiControlActivo.ReadOnly = False Then
-            If codigo_tecla = 8 And Len(MiControlActivo.Text) > 0 Then
-                MiControlActivo.Text = MiControlActivo.Text.Substring(0, Len(MiControlActivo.Text) - 1)
+        If ct_foco.ReadOnly = False Then
+            If codigo_tecla = 8 And Len(ct_foco.Text) > 0 Then
+                ct_foco.Text = ct_foco.Text.Substring(0, Len(ct_foco.Text) - 1)
             ElseIf codigo_tecla <> 8 And codigo_tecla <> 13 Then
-                MiControlActivo.Text = MiControlActivo.Text & Chr(codigo_tecla)
+                ct_foco.Text = ct_foco.Text & Chr(codigo_tecla)
             End If
         End If
         On Error GoTo 0
@@ -60,13 +60,13 @@ Partial Public Class frmPrecioSalones
         End Select
     End Sub
     Private Sub frmPrecios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        miconexion = New UtilidadesNet.ConexionNet(Conexion)
+        cnn = New UtilidadesNet.ConexionNet(conexionMDB)
         ' The form must see keys before the focused control, or the F10 and F11 shortcuts would
         ' only work with the form itself focused.
         Me.KeyPreview = True
         AddHandler Me.KeyDown, AddressOf TecladoLetras1_KeyDown
         PantallaInicial()
-        fr_SeparacionH2.BackColor = ObtenerColor_Barras
+        fr_SeparacionH2.BackColor = clsColor.ObtenerColor_Barras
 
     End Sub
 
@@ -94,10 +94,10 @@ Partial Public Class frmPrecioSalones
     End Sub
     Private Sub cargar_grid_productos()
         Dim sentencia As String
-        sentencia = "SELECT producto.cod_producto,producto.nombre, cod_clase,clase.nombre_clase from producto INNER JOIN clase on producto.cod_clase=clase.cod_Clase Where fuera_venta = FALSE AND cod_clase <>7 order by producto.nombre"
+        sentencia = "SELECT producto.cod_producto,producto.nombre, producto.cod_clase,clase.nombre_clase from producto INNER JOIN clase on producto.cod_clase=clase.cod_Clase Where fuera_venta = FALSE AND producto.cod_clase <>7 order by producto.nombre"
 
         'ejecutar sentencia
-        Dim consulta As New OleDbDataAdapter(sentencia, Conexion)
+        Dim consulta As New OleDbDataAdapter(sentencia, conexionMDB)
         Dim dc As New DataSet
         Dim registros As Integer
 
@@ -106,7 +106,7 @@ Partial Public Class frmPrecioSalones
 
         ' Both grids share the same DataTable, so they always show the same rows.
         gridProductos.DataSource = dc.Tables("productos_salones")
-        gridProductosAux.DataSource = dc.Tables("productos_salones")
+        origenDatos.DataSource = dc.Tables("productos_salones")
 
         Dim precio As Double
         ' This runs one query per product row. A row is highlighted only when its venue price is
@@ -115,7 +115,7 @@ Partial Public Class frmPrecioSalones
         For Each j As DataGridViewRow In gridProductos.Rows
             precio = ObtenerPrecioSalon(CStr(j.Cells("cod_producto").Value), "")
             If precio > 0 Then
-                j.DefaultCellStyle.BackColor = ObtenerColor_Foco
+                j.DefaultCellStyle.BackColor = clsColor.ObtenerColor_Foco
             End If
         Next
     End Sub
@@ -125,7 +125,7 @@ Partial Public Class frmPrecioSalones
 
         'ejecutar sentencia
         Dim consulta As DataTableReader
-        consulta = miconexion.ConsultaBD_DataTableReader(sentencia)
+        consulta = cnn.ConsultaBD_DataTableReader(sentencia)
 
         Dim filas_nuevas As Integer
 
@@ -151,7 +151,7 @@ Partial Public Class frmPrecioSalones
         sentencia = "SELECT precio_salones from precios_salones where codSeleccionados = " & CLng(Val(cod))
         Dim consulta As DataTableReader
 
-        consulta = miconexion.ConsultaBD_DataTableReader(sentencia)
+        consulta = cnn.ConsultaBD_DataTableReader(sentencia)
 
         If consulta.Read Then
             precio = IIf(IsDBNull(consulta("precio_salones")), -1, consulta("precio_salones"))
@@ -166,11 +166,11 @@ Partial Public Class frmPrecioSalones
         Dim controles_salones As New List(Of Object)
 
         Dim sentencia As String
-        sentencia = "Select cod_salon, nombre_salon, color_salon, capacidad from salon Order by nombre_salon"
+        sentencia = "Select * from salon Order by nombre_salon"
 
         Dim consulta1 As DataTableReader
 
-        consulta1 = miconexion.ConsultaBD_DataTableReader(sentencia)
+        consulta1 = cnn.ConsultaBD_DataTableReader(sentencia)
 
         Dim BackColor_selecc As Color
 
@@ -217,7 +217,7 @@ Partial Public Class frmPrecioSalones
             Dim salon_pulsado As Salon = Objp_salon.Valor
             Dim imprimir As Boolean = False
             valor_salon = salon_pulsado.codigo
-            cod_salon_seleccionado = CInt(valor_salon)
+            codSalonPromoTipo2 = CInt(valor_salon)
 
             lblSalon.Text = salon_pulsado.nombre
 
@@ -231,7 +231,7 @@ Partial Public Class frmPrecioSalones
         sentencia = "SELECT * FROM grupo"
         Dim consulta As DataTableReader
 
-        consulta = miconexion.ConsultaBD_DataTableReader(sentencia)
+        consulta = cnn.ConsultaBD_DataTableReader(sentencia)
 
         While consulta.Read
 
@@ -247,7 +247,7 @@ Partial Public Class frmPrecioSalones
             Dim f As FamiliaObj = New FamiliaObj(consulta.Item("cod_grupo").ToString, consulta.Item("nombre_grupo").ToString, consulta.Item("color_grupo").ToString, consulta.Item("color").ToString)
             objpanel_Prov = ConstruirObjetoPanel(f, colorfondo, consulta.Item("nombre_grupo"), consulta.Item("color_grupo").ToString)
             objpanel_Prov.Valor = f
-            AddHandler objpanel_Prov.ClickBoton, AddressOf panelFamilias_ClickBoton
+            AddHandler objpanel_Prov.ClickBoton, AddressOf botonFamilia_EventoClick
 
             controles_panel_familia.Add(objpanel_Prov)
 
@@ -271,15 +271,15 @@ Partial Public Class frmPrecioSalones
     Sub cargarproductosprimer(ByVal familia As Integer)
 
         ' No price highlighting is applied to these rows, and class 7 is not excluded here.
-        Dim s_sql As String = "select producto.cod_producto,producto.nombre,cod_clase,clase.nombre_clase from producto INNER JOIN clase on producto.cod_clase=clase.cod_clase where grupo= " & familia & " and fuera_venta=FALSE order by producto.nombre"
+        Dim s_sql As String = "select producto.cod_producto,producto.nombre,producto.cod_clase,clase.nombre_clase from producto INNER JOIN clase on producto.cod_clase=clase.cod_clase where grupo= " & familia & " and fuera_venta=FALSE order by producto.nombre"
         'ejecutar sentencia
-        Dim consulta As New OleDbDataAdapter(s_sql, Conexion)
+        Dim consulta As New OleDbDataAdapter(s_sql, conexionMDB)
         Dim dc As New DataSet
         Dim registros As Integer
         dc.Reset()
         registros = consulta.Fill(dc, "productos_salones")
         gridProductos.DataSource = dc.Tables("productos_salones")
-        gridProductosAux.DataSource = dc.Tables("productos_salones")
+        origenDatos.DataSource = dc.Tables("productos_salones")
     End Sub
     Private Function ConstruirObjetoPanel(valor As Object, color_boton As Color, texto As String, Optional imagen As String = "") As Object
         Dim objeto As New PanelTactil2017.ObjetoPanel

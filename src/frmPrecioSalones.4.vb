@@ -43,7 +43,7 @@ Partial Public Class frmPrecioSalones
 
     Function Filtrar_DataGridView(ByVal campo As String, ByVal valor As String) As Integer 'campo=columna en la q tiene que estar valor para que demuestre la fila
 
-        If bsProductos.DataSource Is Nothing Then
+        If origenDatos.DataSource Is Nothing Then
             Return 0
         End If
         Try
@@ -54,7 +54,7 @@ Partial Public Class frmPrecioSalones
             Select Case aux
                 Case ("CODIGO")
                     If valor <> Todos Then
-                        strFilter = "convert([Codigo],'System.String') Like '" & valor
+                        strFilter = "convert([cod_producto],'System.String') Like '" & valor & "%'"
                     End If
                 Case ("CONTIENE_NOMBRE")
                     If valor <> "" Then
@@ -69,9 +69,9 @@ Partial Public Class frmPrecioSalones
             End Select
 
 
-            bsProductos.Filter = strFilter
-            gridProductos.DataSource = bsProductos.DataSource
-            Return bsProductos.Count
+            origenDatos.Filter = strFilter
+            gridProductos.DataSource = origenDatos.DataSource
+            Return origenDatos.Count
         Catch ex As Exception
 
         End Try
@@ -81,8 +81,8 @@ Partial Public Class frmPrecioSalones
 
     Private Sub ct_buscar_n_GotFocus(sender As Object, e As EventArgs) Handles ct_buscar_n.GotFocus, ct_buscar_c.GotFocus, txtDescuento.GotFocus
         ct_foco = sender
-        sender.backcolor = colorNet.ObtenerColor_Foco
-        sender.first()
+        sender.backcolor = clsColor.ObtenerColor_Foco
+        sender.SelectAll()
     End Sub
 
     ''' <summary>
@@ -96,7 +96,7 @@ Partial Public Class frmPrecioSalones
     End Sub
 
     Private Sub ct_buscar_n_LostFocus(sender As Object, e As EventArgs) Handles ct_buscar_n.LostFocus, ct_buscar_c.LostFocus, txtDescuento.LostFocus
-        sender.backcolor = colorNet.ObtenercolorTextBox
+        sender.backcolor = clsColor.ObtenercolorTextBox
     End Sub
 
     Private Sub ct_buscar_n_TextChanged(sender As Object, e As EventArgs) Handles ct_buscar_n.TextChanged
@@ -132,7 +132,7 @@ Partial Public Class frmPrecioSalones
         Dim lista As Boolean = False
         Dim consulta As String
         Dim dr As DataTableReader
-        dr = conex.ConsultaBD_DataTableReader(consulta)
+        dr = cnn.ConsultaBD_DataTableReader(consulta)
         If dr.Read Then
             If dr(Me.CADENA_CONTADOR) > 0 Then
                 lista = True
@@ -182,7 +182,7 @@ Partial Public Class frmPrecioSalones
         gridSeleccionados.Rows(gridSeleccionados.RowCount - 1).Cells(CADENA_CODIGO_SALON).Value = codSalonPromoTipo2
         gridSeleccionados.Rows(gridSeleccionados.RowCount - 1).Cells(CADENA_SALON).Value = lblSalon.Text
 
-        gridProductos.Rows(filaProductos).DefaultCellStyle.BackColor = colorNet.ObtenerColor_Resalto
+        gridProductos.Rows(filaProductos).DefaultCellStyle.BackColor = clsColor.ObtenerColor_Resalto
 
     End Sub
     ''' <summary>
@@ -194,7 +194,7 @@ Partial Public Class frmPrecioSalones
         If codigo > 0 Then
             Dim consulta As String
             consulta = "SELECT salon.Nombre FROM salon WHERE salon.Codigo = " & CStr(codigo)
-            Dim dr = conex.ConsultaBD_DataTableReader(consulta)
+            Dim dr = cnn.ConsultaBD_DataTableReader(consulta)
 
             If dr.Read Then
                 nombre = IIf(IsDBNull(dr.Item("Nombre")), CADENA_DESCONOCIDO, dr.Item("Nombre"))
@@ -245,19 +245,19 @@ Partial Public Class frmPrecioSalones
 
 
         For Each fila As DataGridViewRow In gridSeleccionados.Rows
-            conex.Delete_BD_Local(Me.TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & fila.Cells(CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & fila.Cells(CADENA_COD_DETALLE_PROMO).Value)
+            cnn.Delete_BD_Local(Me.TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & fila.Cells(CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & fila.Cells(CADENA_COD_DETALLE_PROMO).Value)
             ' A new code is read for each row, after the previous insert. Successive rows
             ' therefore get increasing codes.
             Dim codPromocion As Long = obtenerCodigo()
             consulta = ""
-            consulta = "INSERT INTO promocion SET promocion.codPromocion  = " & codPromocion & ", "
+            consulta = "promocion.codPromocion  = " & codPromocion & ", "
             consulta = consulta & "promocion.codigoProducto  = " & fila.Cells(CADENA_COD_PRODUCTO).Value & ", "
             consulta = consulta & "promocion.Precio  = " & fila.Cells(CADENA_PRECIO).Value & ", "
             consulta = consulta & "promocion.codDetallepromocion  = " & fila.Cells(CADENA_COD_DETALLE_PROMO).Value & ", "
             ' The salon column is always written as 0 here, whatever the row's salon is.
             consulta = consulta & "promocion.salon  = 0"
 
-            conex.Insert_BD_Local(Me.TABLA_PROMOCION, consulta, "", False, "")
+            cnn.Insert_BD_Local(Me.TABLA_PROMOCION, consulta, "", False, "")
 
         Next
     End Sub
@@ -271,7 +271,7 @@ Partial Public Class frmPrecioSalones
         ' The cast to unsigned orders text codes by number, so "10" ranks above "9".
         consulta = "SELECT MAX(CAST(promocion.codPromocion AS unsigned)) AS codigo FROM promocion"
         Dim dr As DataTableReader
-        dr = conex.ConsultaBD_DataTableReader(consulta)
+        dr = cnn.ConsultaBD_DataTableReader(consulta)
 
         If dr.Read Then
             If Not IsDBNull(dr.Item("codigo")) Then
@@ -287,7 +287,7 @@ Partial Public Class frmPrecioSalones
         ' Yellow marks the button as selected, and a second click restores the normal button
         ' colour.
         If CType(sender.BackColor, Color) = Color.Yellow Then
-            sender.BackColor = colorNet.ObtenercolorFondoBoton
+            sender.BackColor = clsColor.ObtenercolorFondoBoton
         Else
             sender.BackColor = Color.Yellow
         End If
@@ -300,7 +300,7 @@ Partial Public Class frmPrecioSalones
         Dim num As Long = 0
 
 
-        Dim dr = conex.ConsultaBD_DataTableReader(CONS_MAX_NUM_PROMO)
+        Dim dr = cnn.ConsultaBD_DataTableReader(CONS_MAX_NUM_PROMO)
 
 
         If dr.Read Then
@@ -315,15 +315,15 @@ Partial Public Class frmPrecioSalones
 #End Region
 #Region "Barra Tipo 2"
     Private Sub txtDescuento_GotFocus(sender As Object, e As EventArgs) Handles txtDescuento.GotFocus
-        sender.BackColor = colorNet.ObtenerColor_Foco
+        sender.BackColor = clsColor.ObtenerColor_Foco
     End Sub
 
     Private Sub txtDescuento_LostFocus(sender As Object, e As EventArgs) Handles txtDescuento.LostFocus
-        sender.BackColor = colorNet.ObtenercolorTextBox
+        sender.BackColor = clsColor.ObtenercolorTextBox
     End Sub
 
     Private Sub txtDescuento_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDescuento.KeyPress
-        e.KeyChar = compNet.textoNumerico(e.KeyChar, sender, 2)
+        e.KeyChar = conex.textoNumerico(e.KeyChar, sender, 2)
     End Sub
 
     ''' <summary>
@@ -332,7 +332,7 @@ Partial Public Class frmPrecioSalones
     ''' </summary>
     Private Sub ELIMINAR_EnlaceProductos(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles gridSeleccionados.CellClick
         If e.RowIndex > -1 Then
-            conex.Delete_BD_Local(Me.TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & gridSeleccionados.Rows(e.RowIndex).Cells(Me.CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & gridSeleccionados.Rows(e.RowIndex).Cells(Me.CADENA_COD_DETALLE_PROMO).Value)
+            cnn.Delete_BD_Local(Me.TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & gridSeleccionados.Rows(e.RowIndex).Cells(Me.CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & gridSeleccionados.Rows(e.RowIndex).Cells(Me.CADENA_COD_DETALLE_PROMO).Value)
             gridSeleccionados.Rows.RemoveAt(e.RowIndex)
         End If
     End Sub
@@ -352,7 +352,7 @@ Partial Public Class frmPrecioSalones
 #End Region
 
     Private Sub frmPrecioSalones_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        auxform = Nothing
+        instancia = Nothing
 
 
 

@@ -9,7 +9,7 @@ Partial Public Class frmPrecioSalones
     ''' Two separate connections are kept. Commands on one do not take part in a transaction opened
     ''' on the other.
     ''' </summary>
-    Private cnn As OleDbConnection
+    Private cnn As ConexionNet
     Private cnn2 As OleDbConnection
     Dim redimensionar As RedimensionarNet
     Dim colorear As ColorearNet

@@ -1,17 +1,18 @@
 Imports System.Data.OleDb
+Imports Lista_Precios.frmPrecioSalones
 
 Partial Public Class frmPreciosTipoVenta
     Inherits System.Windows.Forms.Form
 
     Public Sub EscribirTeclado(tecla As Object)
         Dim car As Integer
-        If txtActivo IsNot Nothing Then
+        If cajaActiva IsNot Nothing Then
             ' Typing after the whole text is selected replaces it. An empty box also matches,
             ' since both lengths are 0.
-            If txtActivo.SelectionLength = txtActivo.Text.Length Then
-                txtActivo.Text = ""
+            If cajaActiva.SelectionLength = cajaActiva.Text.Length Then
+                cajaActiva.Text = ""
             End If
-            txtActivo.SelectionStart = txtActivo.Text.Length
+            cajaActiva.SelectionStart = cajaActiva.Text.Length
             Dim boton As Button = tecla
 
             If boton.Tag.Length > 1 Then
@@ -26,11 +27,11 @@ Partial Public Class frmPreciosTipoVenta
                 ' Single-character tags are the key's own character, filtered below according
                 ' to which box is active.
                 Dim c As Char = boton.Tag
-                Select Case txtActivo.Name
-                    Case ct_precio_q.Name
-                        c = objUtilidades.textoNumerico(boton.Tag, txtActivo, 2)
+                Select Case cajaActiva.Name
+                    Case txtDescuento.Name
+                        c = comprobaciones.textoNumerico(boton.Tag, cajaActiva, 2)
                     Case ct_buscar_c.Name
-                        c = objUtilidades.textoSoloNumeros(boton.Tag)
+                        c = comprobaciones.textoSoloNumeros(boton.Tag)
                 End Select
                 car = Asc(c)
             End If
@@ -39,12 +40,12 @@ Partial Public Class frmPreciosTipoVenta
             On Error Resume Next
             ' Read-only boxes never change. Backspace on an empty box does nothing, and Enter
             ' is never added as text.
-            If Not txtActivo.ReadOnly Then
-                If car = Keys.Back And Len(txtActivo.Text) > 0 Then
-                    txtActivo.Text = txtActivo.Text.Substring(0, Len(txtActivo.Text) - 1)
+            If Not cajaActiva.ReadOnly Then
+                If car = Keys.Back And Len(cajaActiva.Text) > 0 Then
+                    cajaActiva.Text = cajaActiva.Text.Substring(0, Len(cajaActiva.Text) - 1)
                 Else
                     If car <> Keys.Back And car <> Keys.Enter Then
-                        txtActivo.Text = txtActivo.Text & Chr(car)
+                        cajaActiva.Text = cajaActiva.Text & Chr(car)
                     End If
                 End If
             End If
@@ -69,13 +70,13 @@ Partial Public Class frmPreciosTipoVenta
     End Sub
 
     Private Sub frmPreciosTipoVenta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Cone1 = New UtilidadesNet.ConexionNet(conexEmpresa)
+        Cone1 = New UtilidadesNet.ConexionNet(conexion)
         ' KeyPreview lets the form see F10/F11 before the focused control handles them.
         Me.KeyPreview = True
         AddHandler Me.KeyDown, AddressOf frmPreciosTipoVenta_KeyDown
 
         PantallaInicial()
-        fr_SeparacionH2.BackColor = objColores.ObtenerColor_Barras
+        fr_SeparacionH2.BackColor = clr.ObtenerColor_Barras
     End Sub
 
     Public Sub PantallaInicial()
@@ -105,17 +106,17 @@ Partial Public Class frmPreciosTipoVenta
         Dim str = "Select c.COdigo, c.Descripcion, " + " c.Pr_1 as Precio1, c.Pr_2 as Precio2, Pr_3 as Precio3,pr_4, " + " c.TipoIva, ti.tipoiva, ti.iva, f.nombre nomFamilia, f.codigo" +
             " From (Catalogo c left Join tiposiva ti on ti.tipoiva=c.TipoIva) left join familias f on f.codigo=c.familia Where C.Estado=false " + " Order by  F.NOmbre, C.descripcion"
         Dim ds As New DataSet
-        Dim das As New OleDbDataAdapter(str, conexEmpresa)
+        Dim das As New OleDbDataAdapter(str, conexion)
 
         ds.Reset()
         das.Fill(ds, "articulos")
         gridProductos.DataSource = ds.Tables("articulos")
-        NReg.DataSource = ds.Tables("articulos")
+        _oBind.DataSource = ds.Tables("articulos")
         ' Runs one offer query per row. A row is highlighted only when its product has an
         ' Ofertraf row with a non-null pre1 above 0.
         For Each fil As DataGridViewRow In gridProductos.Rows
             If ObtenerPrecioSalon(fil.Cells("cod").Value, "") > 0.0 Then
-                fil.DefaultCellStyle.BackColor = objColores.ObtenerColor_Foco
+                fil.DefaultCellStyle.BackColor = clr.ObtenerColor_Foco
             End If
         Next
 
@@ -197,7 +198,7 @@ Partial Public Class frmPreciosTipoVenta
             Dim objet As Salon = obj.Valor
             Dim Ocupado As Boolean = False
             str = objet.codigo
-            idSalon = str
+            salon_actual = str
             lblSalon.Text = objet.nombre
 
         End If
@@ -223,7 +224,7 @@ Partial Public Class frmPreciosTipoVenta
             Dim objeto As New FamiliaObj(dt("codigo").ToString(), dt("nombre").ToString(), dt("bmp").ToString(), dt("teclado").ToString())
             objpanel_Prov = BotonPanel(objeto, colorBoton, dt("nombre"), dt("bmp").ToString())
             objpanel_Prov.Valor = objeto
-            AddHandler objpanel_Prov.ClickBoton, AddressOf objpanel_Familia_ClickBoton
+            AddHandler objpanel_Prov.ClickBoton, AddressOf objTeclado_ClickAceptar
 
             lista.Add(objpanel_Prov)
             contador += 1
@@ -244,12 +245,12 @@ Partial Public Class frmPreciosTipoVenta
         Dim str As String = "Select c.Codigo, c.Descripcion, c.PR_1 as Precio1,c.Pr_2 as Precio2, c.pr_3 as Precio3,pr_4, c.TipoIva, ti.tipoiva, ti.iva From (Catalogo c left Join tiposiva ti on ti.tipoiva=c.TipoIva) " +
     " Where C.Estado=false and C.Familia =" & familia & " Order by  C.codigo"
         Dim ds As New DataSet
-        Dim das As New OleDbDataAdapter(str, conexEmpresa)
+        Dim das As New OleDbDataAdapter(str, conexion)
         ds.Reset()
 
         Dim NRegistros As Integer = das.Fill(ds, "articulos")
         gridProductos.DataSource = ds.Tables("articulos")
-        NReg.DataSource = ds.Tables("articulos")
+        _oBind.DataSource = ds.Tables("articulos")
 
     End Sub
 

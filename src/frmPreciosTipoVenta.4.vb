@@ -1,6 +1,7 @@
 Imports PanelTactil2017
 Imports Lista_Precios.C_FuncionesGenerales
 Imports Lista_Precios.UtilidadCadenas
+Imports Lista_Precios.frmPrecioSalones
 Partial Public Class frmPreciosTipoVenta
     Inherits System.Windows.Forms.Form
 
@@ -19,7 +20,7 @@ Partial Public Class frmPreciosTipoVenta
     End Sub
 
     Public Function Filtrar_DataGridView(campo As String, valor As String) As Integer
-        If bs.DataSource Is Nothing Then
+        If _oBind.DataSource Is Nothing Then
             Return 0
         End If
         Try
@@ -41,9 +42,9 @@ Partial Public Class frmPreciosTipoVenta
             End Select
 
             ' el filtro de la vista
-            bs.Filter = filtro
-            Me.gridProductos.DataSource = bs.DataSource
-            Return bs.Count
+            _oBind.Filter = filtro
+            Me.gridProductos.DataSource = _oBind.DataSource
+            Return _oBind.Count
         Catch ex As Exception
 
             Return 0
@@ -52,8 +53,8 @@ Partial Public Class frmPreciosTipoVenta
     End Function
 
     Private Sub ct_buscar_c_GotFocus(sender As Object, e As EventArgs) Handles txtDescuento.GotFocus, ct_buscar_n.GotFocus, ct_buscar_c.GotFocus
-        txtFoco = sender
-        sender.BackColor = ct_fondos.ObtenerColor_Foco()
+        cajaActiva = sender
+        sender.BackColor = clr.ObtenerColor_Foco()
         sender.SelectAll()
     End Sub
 
@@ -67,7 +68,7 @@ Partial Public Class frmPreciosTipoVenta
     End Sub
 
     Private Sub ct_buscar_n_LostFocus(sender As Object, e As EventArgs) Handles txtDescuento.LostFocus, ct_buscar_n.LostFocus, ct_buscar_c.LostFocus
-        sender.BackColor = ct_fondos.ObtenercolorTextBox()
+        sender.BackColor = clr.ObtenercolorTextBox()
     End Sub
 
     Private Sub ct_buscar_n_TextChanged(sender As Object, e As EventArgs) Handles ct_buscar_n.TextChanged
@@ -134,7 +135,7 @@ Partial Public Class frmPreciosTipoVenta
         End If
         Me.gridSeleccionados.Rows(Me.gridSeleccionados.RowCount - 1).Cells("salon").Value = salon_actual
         Me.gridSeleccionados.Rows(Me.gridSeleccionados.RowCount - 1).Cells("Nomsalon").Value = lblSalon.Text
-        Me.gridProductos.Rows(codigoAgregar).DefaultCellStyle.BackColor = ct_fondos.ObtenerColor_Resalto()
+        Me.gridProductos.Rows(codigoAgregar).DefaultCellStyle.BackColor = clr.ObtenerColor_Resalto()
 
 
     End Sub
@@ -228,11 +229,11 @@ Partial Public Class frmPreciosTipoVenta
 
 
     Private Sub txtDescuento_GotFocus(sender As Object, e As EventArgs) Handles txtDescuento.GotFocus
-        sender.BackColor = ct_fondos.ObtenerColor_Foco()
+        sender.BackColor = clr.ObtenerColor_Foco()
     End Sub
 
     Private Sub txtDescuento_LostFocus(sender As Object, e As EventArgs) Handles txtDescuento.LostFocus
-        sender.BackColor = ct_fondos.ObtenercolorTextBox()
+        sender.BackColor = clr.ObtenercolorTextBox()
     End Sub
 
     Private Sub txtDescuento_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDescuento.KeyPress
@@ -255,7 +256,7 @@ Partial Public Class frmPreciosTipoVenta
     End Sub
 
     Private Sub frmPreciosTipoVenta_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        frmP = Nothing
+        _instance = Nothing
     End Sub
 
     Private Sub cmdContinuar_Click(sender As Object, e As EventArgs) Handles cmdContinuar.Click
@@ -266,10 +267,10 @@ Partial Public Class frmPreciosTipoVenta
     End Sub
 
     Private Sub asignarcolorbotonessalones(sender As Object, e As EventArgs) Handles cmdPedido.Click, cmdRecogida.Click, cmdLLevar.Click, cmdLocal.Click
-        cmdLocal.BackColor = ct_fondos.ObtenercolorFondoBoton()
-        cmdLLevar.BackColor = ct_fondos.ObtenercolorFondoBoton()
-        cmdPedido.BackColor = ct_fondos.ObtenercolorFondoBoton()
-        cmdRecogida.BackColor = ct_fondos.ObtenercolorFondoBoton()
+        cmdLocal.BackColor = clr.ObtenercolorFondoBoton()
+        cmdLLevar.BackColor = clr.ObtenercolorFondoBoton()
+        cmdPedido.BackColor = clr.ObtenercolorFondoBoton()
+        cmdRecogida.BackColor = clr.ObtenercolorFondoBoton()
         sender.BackColor = Color.Yellow
         salon_actual = sender.Tag
         lblSalon.Text = sender.Text

@@ -87,7 +87,7 @@ Partial Public Class frmPreciosTipoVenta
     ''' This starts at 0, the same value as the index of the first grid row.
     ''' </summary>
     Dim filaActual As Integer
-    Dim conexion As UtilidadesNet.ConexionNet
+    Dim conexion As OleDbConnection
 
     ''' <summary>
     ''' The same WithEvents rule applies here. Assigning another ObjetoPanel unhooks its Handles
@@ -101,5 +101,9 @@ Partial Public Class frmPreciosTipoVenta
     ''' must come after that.
     ''' </summary>
     Dim bsDatos As System.Windows.Forms.BindingSource
+
+    ''' <summary>The sale type chosen with its button; -1 until one is chosen.</summary>
+    Dim salon_actual As Object = -1
+    Friend WithEvents codigo As System.Windows.Forms.DataGridViewTextBoxColumn
 
 End Class

@@ -58,7 +58,8 @@ Partial Public Class frmPrincipal
     Friend WithEvents DateTimePicker_horadesde As TextBox
     Friend WithEvents DateTimePicker_horahasta As TextBox
 
-    Private Sub cmdnuevo_Click(sender As Object, e As EventArgs)
+    Private Sub cmdnuevo_Click(sender As Object, e As EventArgs) Handles cmdnuevo.Click
+        ModoEdicion = ConstBotonAniadir
         bt_aceptar.Visible = True
         bt_cancelar.Visible = True
         cmdnuevo.Visible = False
@@ -109,7 +110,7 @@ Partial Public Class frmPrincipal
     End Sub
 
 
-    Private Sub Timer_anadirproductos_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_anadirproductos_Tick(sender As Object, e As EventArgs) Handles Timer_anadirproductos.Tick
         ' Each tick flips the button between yellow and color_boton, and the 101st tick stops the
         ' timer. That gives 100 flips, an even number, so the button ends on color_boton with
         ' iluminar False. The counter is reset so a later enable blinks for the full count again.
@@ -131,7 +132,7 @@ Partial Public Class frmPrincipal
 
     Private Sub cmdComercia_Click(sender As Object, e As EventArgs)
     End Sub
-    Private Sub frmPrincipal_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frmPrincipal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Clearing the shared reference lets the next Instance call build a new form.
         _Instance = Nothing
     End Sub
@@ -163,7 +164,7 @@ Partial Public Class frmPrincipal
 
             ' Tags compared here are late-bound Object values; any tag not taken by this branch is
             ' read below as the single character to type.
-            If objBtn.Tag > 1 Then
+            If objBtn.Tag.Length > 1 Then
                 If objBtn.Tag = False Then
                     codigoTecla = 8 'backspace'
                 Else
@@ -202,7 +203,7 @@ Partial Public Class frmPrincipal
             On Error GoTo 0
         End If
     End Sub
-    Private Sub Txt_articulo_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Txt_articulo_GotFocus(sender As Object, e As EventArgs) Handles Txt_nombrelista.GotFocus, DateTimePicker_horadesde.GotFocus, DateTimePicker_horahasta.GotFocus, txtTerminal.GotFocus, txt_nuevoprecio.GotFocus
 
 
         elemento = sender
@@ -211,7 +212,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub Txt_articulo_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Txt_articulo_LostFocus(sender As Object, e As EventArgs) Handles Txt_nombrelista.LostFocus, DateTimePicker_horadesde.LostFocus, DateTimePicker_horahasta.LostFocus, txtTerminal.LostFocus, txt_nuevoprecio.LostFocus
 
         sender.backcolor = colorear.ObtenercolorTextBox
 

@@ -62,7 +62,7 @@ Partial Public Class frmPrincipal
     ''' Copies the selected product's current price from column 3 and moves focus to the new price
     ''' box.
     ''' </summary>
-    Private Sub Grid_productos_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub Grid_productos_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_productos.CellDoubleClick
         Dim fila As Integer
         fila = grid_productos.CurrentRow.Index
         txt_precioactual.Text = grid_productos.Rows(fila).Cells(3).Value.ToString
@@ -99,17 +99,18 @@ Partial Public Class frmPrincipal
             Registro = Registro & "Codigo_lista='" & lb_codigolista.Text & "',"
             Registro = Registro & "Fecha_vigencia_desde=Null,"
             Registro = Registro & "Terminal='" & Terminal & "',"
+            Registro = Registro & "descripcion='" & Replace(descripcion, "'", "''") & "',"
             Insert_BD_Local(Tabla_LP, Registro, "", False, "")
         End If
     End Sub
 
-    Private Sub txt_nuevoprecio_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_nuevoprecio_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_nuevoprecio.KeyPress
         ' Each key is replaced by what the numeric filter returns, keeping the price to two
         ' decimals.
         e.KeyChar = textoNumericoDosDecimales(e.KeyChar, sender)
     End Sub
 
-    Private Sub txt_nuevoprecio_Leave(sender As Object, e As EventArgs)
+    Private Sub txt_nuevoprecio_Leave(sender As Object, e As EventArgs) Handles txt_nuevoprecio.Leave
         Dim codigo As Decimal
         Dim descripcion As String
         Dim codigolista As Decimal
@@ -160,7 +161,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Asks for confirmation, deletes the product from the list and reloads the list.
     ''' </summary>
-    Private Sub Grid_productosincluidos_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub Grid_productosincluidos_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_productosincluidos.CellDoubleClick
         Dim descripcion As String
         Dim fila As Integer
         Dim borrado As Integer
@@ -182,7 +183,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Returns from list editing to the list overview and restores its buttons.
     ''' </summary>
-    Private Sub Bt_volverlista_Click(sender As Object, e As EventArgs)
+    Private Sub Bt_volverlista_Click(sender As Object, e As EventArgs) Handles bt_volverlista.Click, bt_cancelar.Click
         Panel_lista.Visible = False
         panel_listaprecios.Visible = True
         bt_volverlista.Visible = False
@@ -212,7 +213,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Saves the list header in edit mode or creates a new list in add mode.
     ''' </summary>
-    Private Sub Bt_aceptar_Click(sender As Object, e As EventArgs)
+    Private Sub Bt_aceptar_Click(sender As Object, e As EventArgs) Handles bt_aceptar.Click
         Dim codigolista As String
         Dim Registro As String = ""
         Dim ActualizacionBD As Integer
@@ -237,7 +238,7 @@ Partial Public Class frmPrincipal
                     Registro = Registro & "Hora_hasta='" & DateTimePicker_horahasta.Text & "',"
                     Registro = Registro & "Terminal='" & Terminal & "',"
                     ActualizacionBD = Update_BD_Local(Tabla_lista, Registro, "", False, "Codigo_lista=" & codigolista & NuloTxt, False, "", "", "", -1)
-                    ActualizacionBD = Update_BD_Local(Tabla_LP, "codigo_lista='" & codigolista & "',", "", False, "", False, "", "", "", -1)
+                    ActualizacionBD = Update_BD_Local(Tabla_LP, "codigo_lista='" & codigolista & "',", "", False, "Codigo_lista IS NULL", False, "", "", "", -1)
                     bt_aceptar.Visible = False
                     bt_cancelar.Visible = False
                     cmdnuevo.Visible = True
@@ -265,7 +266,7 @@ Partial Public Class frmPrincipal
                     Registro = Registro & "Hora_hasta='" & DateTimePicker_horahasta.Text & "',"
                     Registro = Registro & "Terminal='" & Terminal & "',"
                     Insert_BD_Local(Tabla_lista, Registro, "", False, "")
-                    ActualizacionBD = Update_BD_Local(Tabla_LP, "codigo_lista='" & NuevoCodigo & "',", "", False, "", False, "", "", "", -1)
+                    ActualizacionBD = Update_BD_Local(Tabla_LP, "codigo_lista='" & NuevoCodigo & "',", "", False, "Codigo_lista IS NULL", False, "", "", "", -1)
                     Panel_productosincluidos.Visible = True
                     grid_productosincluidos.Enabled = True
                     bt_anadirproductos.Visible = True
@@ -283,7 +284,7 @@ Partial Public Class frmPrincipal
                     bt_aceptar.Visible = False
                     bt_volverlista.Visible = True
                     ' The counter is reset before the timer starts ticking every 1000 ms.
-                    Contador = 0
+                    contadoranadirproductos = 0
                     Timer_anadirproductos.Interval = 1000
                     Timer_anadirproductos.Enabled = True
                     cmdnuevo.Visible = False
