@@ -12,7 +12,7 @@ INSERT INTO salon VALUES (1, 'Comedor', 1, 'Comedor', '', 60, '', '1', 'Comedor'
     (2, 'Terraza', 2, 'Terraza', '', 40, '', '2', 'Terraza', '', 0), (3, 'Barra', 3, 'Barra', '', 12, '', '3', 'Barra', '', 1);
 INSERT INTO promocion VALUES (1, 102, 2.5, 2, 0);
 INSERT INTO listas VALUES (1, 'Invierno', '11/2/2026', '11/1/2026', '2/28/2027', '12:00:00 AM', '11:59:00 PM', 1),
-    (2, 'Verano', '5/2/2026', '6/1/2026', '9/30/2026', '12:00:00 AM', '11:59:00 PM', 1);
+    (2, 'Primavera', '5/2/2026', '6/1/2026', '9/30/2026', '12:00:00 AM', '11:59:00 PM', 1);
 INSERT INTO lineas_lista VALUES (101, 'Agua mineral', 1.1, 1, NULL, 1), (102, 'Cola', 1.9, 1, NULL, 1), (301, 'Paella', 11.0, 2, NULL, 1);
 INSERT INTO precio_activado VALUES (NULL);
 INSERT INTO tiposiva VALUES (1, 10.0), (2, 21.0);
