@@ -45,13 +45,7 @@ Partial Public Class frmPrincipal
         adaptador.Fill(ds, Tabla_lista)
         grid_listas.DataSource = ds.Tables(Tabla_lista)
         Timer_anadirproductos.Enabled = False
-        Panel_lista.Visible = False
-        panel_listaprecios.Visible = True
-        bt_aceptar.Visible = False
-        bt_cancelar.Visible = False
-        bt_volverlista.Visible = False
-        cmdnuevo.Visible = True
-        bt_salir.Visible = True
+        Bt_volverlista_Click(Nothing, EventArgs.Empty)
     End Sub
 
     ''' <summary>Opens the list double-clicked in the overview for editing.</summary>
