@@ -95,8 +95,8 @@ Partial Class frmPrecioSalones
         Me.lblSalon = New Label With {.Bounds = New Rectangle(520, 0, 480, 22), .Font = New Font("Tahoma", 11, FontStyle.Bold)}
         Me.Panel_tactil_salones = New PanelTactil2017.PanelTactil With {.Bounds = New Rectangle(520, 22, 480, 70), .NumColumnasPanelInterno = 5}
         Me.gridProductos = Rejilla(New Rectangle(10, 100, 500, 300))
-        Me.Label12 = New Label With {.Text = "Productos con precio por salón", .Bounds = New Rectangle(520, 100, 480, 20)}
-        Me.gridSeleccionados = Rejilla(New Rectangle(520, 122, 480, 278))
+        Me.gridSeleccionados = Rejilla(New Rectangle(520, 100, 480, 300))
+        Me.Label12 = New Label With {.Text = "Precio en el salón elegido", .Bounds = New Rectangle(520, 405, 480, 20)}
         Me.codSeleccionados = Columna("codSeleccionados", "Código", True)
         Me.NomSalon = Columna("NomSalon", "Producto", True)
         Me.descuento = Columna("descuento", "Clase", False)

@@ -8,7 +8,7 @@ CREATE TABLE Configuracion (disco_de_trabajo TEXT, procesador_de_trabajo TEXT, I
 CREATE TABLE Directorios (disco TEXT, procesador TEXT);
 CREATE TABLE datosg (disco TEXT, procesador TEXT);
 CREATE TABLE usuarios (CODIGO TEXT, ICONO TEXT);
-CREATE TABLE idiomas (tidioma TEXT, valor BOOLEAN);
+CREATE TABLE idiomas (tidioma TEXT, valor BOOLEAN, idioma TEXT);
 CREATE TABLE traducciones (formulario TEXT, control TEXT, idioma TEXT, texto TEXT);
 CREATE TABLE colores (nombre TEXT, color INTEGER);
 CREATE TABLE Resolucion (ancho INTEGER, alto INTEGER);

@@ -1,5 +1,5 @@
 -- Sample rows for trying the program: they stand in for a point-of-sale system's own data.
-INSERT INTO idiomas VALUES ('cat', 1);
+INSERT INTO idiomas VALUES ('cat', 1, NULL);
 INSERT INTO Configuracion VALUES ('C', 'P1', NULL);
 INSERT INTO Resolucion VALUES (1024, 768);
 INSERT INTO colores VALUES ('hijo', -657931), ('barras', -12156236), ('foco', -4144960), ('resalto', -1468806), ('textbox', -1);
