@@ -115,7 +115,7 @@ Partial Public Class frmPreciosTipoVenta
         ' Runs one offer query per row. A row is highlighted only when its product has an
         ' Ofertraf row with a non-null pre1 above 0.
         For Each fil As DataGridViewRow In gridProductos.Rows
-            If ObtenerPrecioSalon(fil.Cells("cod").Value, "") > 0.0 Then
+            If ObtenerPrecioSalon(fil.Cells("codigo").Value, "") > 0.0 Then
                 fil.DefaultCellStyle.BackColor = clr.ObtenerColor_Foco
             End If
         Next
@@ -125,7 +125,7 @@ Partial Public Class frmPreciosTipoVenta
     Private Sub mostrarSeleccionados()
         ' Inner joins keep only products assigned to a sale type that exists in tiporeserva. A
         ' product gets one row per assigned sale type.
-        Dim str = "Select C.codigo,c.Descripcion, c.Pr_1 as Precio1,c.pr_2 as Precio2, c.pr_3 as Precio3,pr_4,  t.nombre " +
+        Dim str = "Select C.codigo,c.Descripcion as Nombre, c.Pr_1 as Precio,c.pr_2 as Precio2, c.pr_3 as Precio3,pr_4, c.familia, at.c40 as descuento, t.nombre as Nomsalon " +
          " from catalogo c " +
          " inner join articulostipoventa at on at.codigoart=c.codigo " +
          " inner join tiporeserva t on t.cod=at.codigo_tipventa " +
@@ -137,7 +137,7 @@ Partial Public Class frmPreciosTipoVenta
             ' already shown.
             fila = gridSeleccionados.Rows.Add
             gridSeleccionados.Rows(fila).Cells(Precio.Name).Value = dt(Precio.Name)
-            gridSeleccionados.Rows(fila).Cells(codigo.Name).Value = dt(codigo.Name)
+            gridSeleccionados.Rows(fila).Cells(codSeleccionados.Name).Value = dt(codSeleccionados.Name)
             gridSeleccionados.Rows(fila).Cells(nombre.Name).Value = dt(nombre.Name)
             gridSeleccionados.Rows(fila).Cells(familia.Name).Value = dt(familia.Name)
             gridSeleccionados.Rows(fila).Cells(descuento.Name).Value = dt(descuento.Name)
@@ -153,13 +153,13 @@ Partial Public Class frmPreciosTipoVenta
         ' Maps sale-type codes 0 to 3 to display labels. Any other value gives an empty
         ' string.
         Select Case tipo
-            Case 0
+            Case "0"
                 descuentoNom = "Llevar"
-            Case 1
+            Case "1"
                 descuentoNom = "Servir"
-            Case 2
+            Case "2"
                 descuentoNom = "Reparto pediente"
-            Case 3
+            Case "3"
                 descuentoNom = "Reparto"
         End Select
         Return descuentoNom
@@ -192,7 +192,7 @@ Partial Public Class frmPreciosTipoVenta
         Dim str = "Select * from tiposala"
         Dim obj As New PanelTactil2017.ObjetoPanel
         obj = contenedor
-        ' A click with no container is ignored. Otherwise the salon code is stored in idSalon
+        ' A click with no container is ignored. Otherwise the salon code is stored in salon_actual
         ' and its name is shown.
         If contenedor IsNot Nothing Then
             Dim objet As Salon = obj.Valor

@@ -33,11 +33,11 @@ Partial Public Class frmPreciosTipoVenta
                     End If
                 Case "NOMBRE"
                     If valor <> "" Then
-                        filtro = "NOMBRE LIKE '%" + valor + "%'"
+                        filtro = "Descripcion LIKE '%" + valor + "%'"
                     End If
                 Case "NUMERO"
                     If valor <> "" Then
-                        filtro = "NUMERO LIKE '%" + valor + "%'"
+                        filtro = "Convert(Codigo, 'System.String') LIKE '%" + valor + "%'"
                     End If
             End Select
 
@@ -77,7 +77,7 @@ Partial Public Class frmPreciosTipoVenta
 
     Private Sub gridProductos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProductos.CellClick
         If (e.RowIndex > -1) Then
-            If salon_actual > -1 Then
+            If salon_actual <> "" Then
                 If Not estaEnGrid(e.RowIndex) Then
                     agregarProductoASeleccionados(e.RowIndex)
                     frPrecioNuevo.Visible = True
@@ -187,13 +187,13 @@ Partial Public Class frmPreciosTipoVenta
     Public Sub GuardarPromo()
         Dim r1 As DataGridViewRow
         For Each r1 In Me.gridSeleccionados.Rows
-            C_FuncionesGenerales.Delete_BD_Local("tiposventaprecios", "", False, "numero=" & r1.Cells("codigo").Value & " and nomsalon='" & r1.Cells("Nomsalon").Value)
+            C_FuncionesGenerales.Delete_BD_Local("tiposventaprecios", "", False, "numero=" & r1.Cells("codigo").Value & " and nomsalon='" & r1.Cells("Nomsalon").Value & "'")
             Dim codigo As Long = obtenerCodigo()
             Dim strSQL = ""
-            strSQL = "codigo, " + CStr(codigo) + ","
+            strSQL = "codigo=" + CStr(codigo) + ","
             strSQL = strSQL + "numero=" & r1.Cells("codigo").Value & ","
-            strSQL = strSQL + "c40,'" & r1.Cells("descuento").Value & ","
-            strSQL = strSQL + "nomsalon,'" & r1.Cells("Nomsalon").Value & ","
+            strSQL = strSQL + "c40='" & r1.Cells("descuento").Value & "',"
+            strSQL = strSQL + "nomsalon='" & r1.Cells("Nomsalon").Value
             strSQL += "'"
             C_FuncionesGenerales.Insert_BD_Local("tiposventaprecios", strSQL, "", False, "")
         Next
@@ -242,7 +242,7 @@ Partial Public Class frmPreciosTipoVenta
     Private Sub gridSeleccionados_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridSeleccionados.CellClick
         If (e.RowIndex > -1) Then
 
-            C_FuncionesGenerales.Delete_BD_Local("tiposventaprecios", "", False, "numero=" & gridSeleccionados.Rows(e.RowIndex).Cells("codigo").Value & " and nomsalon='" & gridSeleccionados.Rows(e.RowIndex).Cells("Nomsalon").Value)
+            C_FuncionesGenerales.Delete_BD_Local("tiposventaprecios", "", False, "numero=" & gridSeleccionados.Rows(e.RowIndex).Cells("codigo").Value & " and nomsalon='" & gridSeleccionados.Rows(e.RowIndex).Cells("Nomsalon").Value & "'")
             gridSeleccionados.Rows.RemoveAt(e.RowIndex)
         End If
     End Sub

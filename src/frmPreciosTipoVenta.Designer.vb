@@ -437,7 +437,7 @@ Partial Class frmPreciosTipoVenta
         Me.NombreSel.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.NombreSel.DataPropertyName = "NombreSel"
         Me.NombreSel.HeaderText = "Nombre"
-        Me.NombreSel.Name = "NombreSel"
+        Me.NombreSel.Name = "Nombre"
         Me.NombreSel.ReadOnly = True
         '
         'PrecioSel
@@ -448,14 +448,14 @@ Partial Class frmPreciosTipoVenta
         Me.PrecioSel.DefaultCellStyle = DataGridViewCellStyle3
         Me.PrecioSel.FillWeight = 20.0!
         Me.PrecioSel.HeaderText = "Precio"
-        Me.PrecioSel.Name = "PrecioSel"
+        Me.PrecioSel.Name = "Precio"
         Me.PrecioSel.ReadOnly = True
         '
         'codSeleccionados
         '
         Me.codSeleccionados.DataPropertyName = "codigo"
         Me.codSeleccionados.HeaderText = "col"
-        Me.codSeleccionados.Name = "codSeleccionados"
+        Me.codSeleccionados.Name = "codigo"
         Me.codSeleccionados.ReadOnly = True
         Me.codSeleccionados.Visible = False
         '
@@ -473,7 +473,7 @@ Partial Class frmPreciosTipoVenta
         Me.NomTipoVenta.DataPropertyName = "NomTipoVenta"
         Me.NomTipoVenta.FillWeight = 30.0!
         Me.NomTipoVenta.HeaderText = "Tipo Venta"
-        Me.NomTipoVenta.Name = "NomTipoVenta"
+        Me.NomTipoVenta.Name = "Nomsalon"
         Me.NomTipoVenta.ReadOnly = True
         '
         'descuento
@@ -491,7 +491,7 @@ Partial Class frmPreciosTipoVenta
         '
         Me.TipoVentaSel.DataPropertyName = "TipoVenta"
         Me.TipoVentaSel.HeaderText = "TipoVentaSel"
-        Me.TipoVentaSel.Name = "TipoVentaSel"
+        Me.TipoVentaSel.Name = "salon"
         Me.TipoVentaSel.ReadOnly = True
         Me.TipoVentaSel.Visible = False
         '
@@ -509,9 +509,9 @@ Partial Class frmPreciosTipoVenta
         '
         'codInterno
         '
-        Me.codInterno.DataPropertyName = "codigoInterno"
+        Me.codInterno.DataPropertyName = "Codigo"
         Me.codInterno.HeaderText = "col"
-        Me.codInterno.Name = "codInterno"
+        Me.codInterno.Name = "codigo"
         Me.codInterno.ReadOnly = True
         Me.codInterno.Visible = False
         '
@@ -1424,6 +1424,7 @@ Partial Class frmPreciosTipoVenta
         DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.gridProductos.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle5
         Me.gridProductos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.gridProductos.AutoGenerateColumns = False
         Me.gridProductos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Nombre, Me.Precio, Me.codInterno, Me.seccion})
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Window
@@ -1445,7 +1446,7 @@ Partial Class frmPreciosTipoVenta
         'Nombre
         '
         Me.Nombre.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-        Me.Nombre.DataPropertyName = "Nombre"
+        Me.Nombre.DataPropertyName = "Descripcion"
         Me.Nombre.HeaderText = "Nombre"
         Me.Nombre.Name = "Nombre"
         Me.Nombre.ReadOnly = True
@@ -1453,7 +1454,7 @@ Partial Class frmPreciosTipoVenta
         'Precio
         '
         Me.Precio.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-        Me.Precio.DataPropertyName = "Precio"
+        Me.Precio.DataPropertyName = "Precio1"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopCenter
         Me.Precio.DefaultCellStyle = DataGridViewCellStyle7
         Me.Precio.FillWeight = 20.0!

@@ -102,8 +102,7 @@ Partial Public Class frmPreciosTipoVenta
     ''' </summary>
     Dim bsDatos As System.Windows.Forms.BindingSource
 
-    ''' <summary>The sale type chosen with its button; -1 until one is chosen.</summary>
-    Dim salon_actual As Object = -1
-    Friend WithEvents codigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    ''' <summary>The Tag of the sale type button chosen; empty until one is chosen.</summary>
+    Dim salon_actual As String = ""
 
 End Class

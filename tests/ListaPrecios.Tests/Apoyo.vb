@@ -41,6 +41,15 @@ Public Module Apoyo
         formulario.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(formulario, argumentos)
     End Sub
 
+    ''' <summary>Clicks the button with that text in one of a form's touch panels.</summary>
+    Public Sub Pulsar(formulario As Object, panel As String, texto As String)
+        Control(Of PanelTactil2017.PanelTactil)(formulario, panel).Controls.Cast(Of PanelTactil2017.ObjetoPanel).Single(Function(b) b.Text = texto).PerformClick()
+    End Sub
+
+    Public Function Nombres(rejilla As DataGridView, columna As String) As List(Of String)
+        Return rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(columna).Value)).ToList()
+    End Function
+
     ''' <summary>
     ''' Runs accion and answers every message box it opens with respuesta; returns the texts of
     ''' those message boxes, so that no test waits on a modal dialog.

@@ -1,5 +1,4 @@
 Imports Lista_Precios
-Imports PanelTactil2017
 
 Public Class PrecioSalonesTests
 
@@ -16,17 +15,8 @@ Public Class PrecioSalonesTests
         Return formulario
     End Function
 
-    ' Clicks the button with that text in one of the touch panels.
-    Private Shared Sub Pulsar(formulario As frmPrecioSalones, panel As String, texto As String)
-        Control(Of PanelTactil)(formulario, panel).Controls.Cast(Of ObjetoPanel).Single(Function(b) b.Text = texto).PerformClick()
-    End Sub
-
     Private Shared Function ClicProducto(formulario As frmPrecioSalones, fila As Integer) As List(Of String)
         Return ConMensajes(Sub() Llamar(formulario, "gridProductos_CellClick", Nothing, New DataGridViewCellEventArgs(0, fila)))
-    End Function
-
-    Private Shared Function Nombres(rejilla As DataGridView, columna As String) As IEnumerable(Of String)
-        Return rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(columna).Value)).ToList()
     End Function
 
     <Fact>
