@@ -46,6 +46,11 @@ Public Module Apoyo
         Control(Of PanelTactil2017.PanelTactil)(formulario, panel).Controls.Cast(Of PanelTactil2017.ObjetoPanel).Single(Function(b) b.Text = texto).PerformClick()
     End Sub
 
+    ''' <summary>Clicks row fila of a price screen's product grid; returns the messages it shows.</summary>
+    Public Function ClicProducto(formulario As Object, fila As Integer) As List(Of String)
+        Return ConMensajes(Sub() Llamar(formulario, "gridProductos_CellClick", Nothing, New DataGridViewCellEventArgs(0, fila)))
+    End Function
+
     Public Function Nombres(rejilla As DataGridView, columna As String) As List(Of String)
         Return rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(columna).Value)).ToList()
     End Function

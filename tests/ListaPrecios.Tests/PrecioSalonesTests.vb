@@ -15,10 +15,6 @@ Public Class PrecioSalonesTests
         Return formulario
     End Function
 
-    Private Shared Function ClicProducto(formulario As frmPrecioSalones, fila As Integer) As List(Of String)
-        Return ConMensajes(Sub() Llamar(formulario, "gridProductos_CellClick", Nothing, New DataGridViewCellEventArgs(0, fila)))
-    End Function
-
     <Fact>
     Public Sub GuardaElPrecioDeUnProductoEnElSalonElegidoYCancelarNoGuarda()
         Dim con = CrearBD("Salones1.mdb", Datos)

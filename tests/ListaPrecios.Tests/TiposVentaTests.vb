@@ -16,10 +16,6 @@ Public Class TiposVentaTests
         Return formulario
     End Function
 
-    Private Shared Function ClicProducto(formulario As frmPreciosTipoVenta, fila As Integer) As List(Of String)
-        Return ConMensajes(Sub() Llamar(formulario, "gridProductos_CellClick", Nothing, New DataGridViewCellEventArgs(0, fila)))
-    End Function
-
     <Fact>
     Public Sub GuardaElImportePorTipoDeVentaYCancelarNoGuarda()
         Dim con = CrearBD("Tipos1.mdb", Datos)
