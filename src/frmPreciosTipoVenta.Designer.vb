@@ -922,7 +922,7 @@ Partial Class frmPreciosTipoVenta
         Me.lblFamilia.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.lblFamilia.Location = New System.Drawing.Point(344, -4)
         Me.lblFamilia.Name = "lblFamilia"
-        Me.lblFamilia.Size = New System.Drawing.Size(170, 20)
+        Me.lblFamilia.Size = New System.Drawing.Size(170, 28)
         Me.lblFamilia.TabIndex = 80
         Me.lblFamilia.Text = "Nombre de la Familia"
         Me.lblFamilia.TextAlign = System.Drawing.ContentAlignment.TopRight

@@ -43,6 +43,7 @@ Namespace Global.PanelTactil2017
         Public Property Valor As Object
         Public Property MostrarImagen As Boolean
         Public Property VisibleLabel As Boolean
+        Public Property ColorLetraLabel As Color
         Public Property AlineacionTextoLabel As ContentAlignment
         Public Property ModoTamañoImagenPictureBox As PictureBoxSizeMode
 
@@ -63,15 +64,6 @@ Namespace Global.PanelTactil2017
             End Get
             Set(value As Color)
                 BackColor = value
-            End Set
-        End Property
-
-        Public Property ColorLetraLabel As Color
-            Get
-                Return ForeColor
-            End Get
-            Set(value As Color)
-                ForeColor = value
             End Set
         End Property
 

@@ -1,4 +1,4 @@
-' Stand-in for the maker's UtilidadesNet library, written from its callers in this program:
+﻿' Stand-in for the maker's UtilidadesNet library, written from its callers in this program:
 ' database access (ConexionNet), key filters (ComprobacionesNet), form scaling
 ' (RedimensionarNet), colours (ColorearNet) and translation (IdiomasNet).
 Imports System.Configuration
@@ -169,12 +169,13 @@ Namespace Global.UtilidadesNet
             Return Leer("nieto", Color.Gainsboro)
         End Function
 
-        ''' <summary>Gives the form the child colour and its text boxes and labels their colours.</summary>
+        ''' <summary>Gives the form the child colour and its text boxes and labels their colours
+        ''' (labels on a dark container, such as a black header, keep their own).</summary>
         Public Sub ColorearFormulario(formulario As Control)
             If TypeOf formulario Is Form Then formulario.BackColor = ObtenercolorHijo()
             For Each c As Control In formulario.Controls
                 If TypeOf c Is TextBox Then c.BackColor = ObtenercolorTextBox()
-                If TypeOf c Is Label Then c.ForeColor = Obtenercolorletra()
+                If TypeOf c Is Label AndAlso formulario.BackColor.GetBrightness() >= 0.5 Then c.ForeColor = Obtenercolorletra()
                 ColorearFormulario(c)
             Next
         End Sub
