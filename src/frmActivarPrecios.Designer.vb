@@ -149,6 +149,7 @@ Partial Class frmActivarPrecios
         Me.grid_lista_precios.Name = "grid_lista_precios"
         Me.grid_lista_precios.ReadOnly = True
         Me.grid_lista_precios.RowHeadersVisible = False
+        Me.grid_lista_precios.RowTemplate.Height = 30
         Me.grid_lista_precios.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grid_lista_precios.Size = New System.Drawing.Size(963, 333)
         Me.grid_lista_precios.TabIndex = 242
