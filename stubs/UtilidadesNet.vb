@@ -80,14 +80,16 @@ Namespace Global.UtilidadesNet
     Public Class ComprobacionesNet
         ''' <summary>
         ''' Key filter for a number with at most decimales decimals: digits, backspace and one
-        ''' decimal separator pass; any other key comes back as Chr(0), which the box ignores.
+        ''' decimal separator typed right after a digit pass; any other key comes back as Chr(0),
+        ''' which the box ignores.
         ''' </summary>
         Public Function textoNumerico(tecla As Char, caja As Object, decimales As Integer) As Char
-            Dim texto As String = CType(caja, TextBox).Text
+            Dim texto As String = CType(caja, TextBox).Text, inicio = CType(caja, TextBox).SelectionStart
             Dim separador = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator(0)
             If tecla = ChrW(8) Then Return tecla
             Dim pos = texto.IndexOf(separador)
-            If tecla = "."c OrElse tecla = ","c Then Return If(pos < 0 AndAlso decimales > 0, separador, ChrW(0))
+            Dim trasDigito = inicio > 0 AndAlso Char.IsDigit(texto(inicio - 1))
+            If tecla = "."c OrElse tecla = ","c Then Return If(pos < 0 AndAlso decimales > 0 AndAlso trasDigito, separador, ChrW(0))
             If Not Char.IsDigit(tecla) Then Return ChrW(0)
             If pos >= 0 AndAlso texto.Length - pos - 1 >= decimales AndAlso CType(caja, TextBox).SelectionLength = 0 Then Return ChrW(0)
             Return tecla

@@ -51,6 +51,15 @@ Public Module Apoyo
         Return ConMensajes(Sub() Llamar(formulario, "gridProductos_CellClick", Nothing, New DataGridViewCellEventArgs(0, fila)))
     End Function
 
+    ''' <summary>Types texto into caja as the keyboard does: each key goes through the box's KeyPress handlers and, unless they turn it into Chr(0), is written at the caret.</summary>
+    Public Sub Teclear(caja As TextBox, texto As String)
+        For Each tecla In texto
+            Dim e As New KeyPressEventArgs(tecla)
+            Llamar(caja, "OnKeyPress", e)
+            If e.KeyChar <> ChrW(0) Then caja.SelectedText = e.KeyChar
+        Next
+    End Sub
+
     Public Function Nombres(rejilla As DataGridView, columna As String) As List(Of String)
         Return rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(columna).Value)).ToList()
     End Function
