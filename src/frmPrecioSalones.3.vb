@@ -26,7 +26,7 @@ Partial Public Class frmPrecioSalones
         Else
             Dim letra_pulsada As Char = controlTeclado.Tag
             Select Case ct_foco.Name
-                Case "Text_codigo"
+                Case txtDescuento.Name
                     letra_pulsada = textoNumerico(controlTeclado.Tag, ct_foco, 2)
                 Case "ct_buscar_c"
                     letra_pulsada = textoSoloNumeros(controlTeclado.Tag)

@@ -80,23 +80,23 @@ Partial Class frmPrecioSalones
     ''' <summary>Builds the screen: title bar, families, salons, products, the selection with its price panel, search boxes and keypad.</summary>
     Private Sub PreCarga()
         Me.components = New System.ComponentModel.Container()
-        Me.fr_cabecera = New Panel With {.Bounds = New Rectangle(0, 0, 1008, 50)}
-        Me.lblTitulo = New Label With {.Text = "Precio por salón", .Font = New Font("Tahoma", 16, FontStyle.Bold), .Bounds = New Rectangle(10, 8, 500, 34)}
-        Me.cmd_Ayuda = New Button With {.Text = "Ayuda", .Bounds = New Rectangle(900, 8, 90, 34)}
-        Me.fr_SeparacionH2 = New Panel With {.Bounds = New Rectangle(0, 48, 1008, 2)}
+        Me.fr_cabecera = New Panel With {.Name = "fr_cabecera", .Bounds = New Rectangle(0, 0, 1008, 50)}
+        Me.lblTitulo = New Label With {.Name = "lblTitulo", .Text = "Precio por salón", .Font = New Font("Tahoma", 16, FontStyle.Bold), .Bounds = New Rectangle(10, 8, 500, 34)}
+        Me.cmd_Ayuda = New Button With {.Name = "cmd_Ayuda", .Text = "Ayuda", .Bounds = New Rectangle(900, 8, 90, 34)}
+        Me.fr_SeparacionH2 = New Panel With {.Name = "fr_SeparacionH2", .Bounds = New Rectangle(0, 48, 1008, 2)}
         Me.fr_cabecera.Controls.AddRange(New Control() {Me.lblTitulo, Me.cmd_Ayuda, Me.fr_SeparacionH2})
-        Me.fr_Zoom1 = New Button With {.BackColor = Color.LightSteelBlue, .Visible = False}
-        Me.fr_Zoom2 = New Button With {.BackColor = Color.LightGreen, .Visible = False}
-        Me.fr_Zoom3 = New Button With {.BackColor = Color.Khaki, .Visible = False}
-        Me.fr_Zoom4 = New Button With {.BackColor = Color.LightSalmon, .Visible = False}
-        Me.frAlta = New Panel With {.Bounds = New Rectangle(0, 50, 1008, 680)}
-        Me.lblFamilia = New Label With {.Bounds = New Rectangle(10, 0, 500, 22), .Font = New Font("Tahoma", 11, FontStyle.Bold)}
-        Me.panelFamilias = New PanelTactil2017.PanelTactil With {.Bounds = New Rectangle(10, 22, 500, 70), .NumColumnasPanelInterno = 5}
-        Me.lblSalon = New Label With {.Bounds = New Rectangle(520, 0, 480, 22), .Font = New Font("Tahoma", 11, FontStyle.Bold)}
-        Me.Panel_tactil_salones = New PanelTactil2017.PanelTactil With {.Bounds = New Rectangle(520, 22, 480, 70), .NumColumnasPanelInterno = 5}
-        Me.gridProductos = Rejilla(New Rectangle(10, 100, 500, 300))
-        Me.gridSeleccionados = Rejilla(New Rectangle(520, 100, 480, 300))
-        Me.Label12 = New Label With {.Text = "Precio en el salón elegido", .Bounds = New Rectangle(520, 405, 480, 20)}
+        Me.fr_Zoom1 = New Button With {.Name = "fr_Zoom1", .BackColor = Color.LightSteelBlue, .Visible = False}
+        Me.fr_Zoom2 = New Button With {.Name = "fr_Zoom2", .BackColor = Color.LightGreen, .Visible = False}
+        Me.fr_Zoom3 = New Button With {.Name = "fr_Zoom3", .BackColor = Color.Khaki, .Visible = False}
+        Me.fr_Zoom4 = New Button With {.Name = "fr_Zoom4", .BackColor = Color.LightSalmon, .Visible = False}
+        Me.frAlta = New Panel With {.Name = "frAlta", .Bounds = New Rectangle(0, 50, 1008, 680)}
+        Me.lblFamilia = New Label With {.Name = "lblFamilia", .Bounds = New Rectangle(10, 0, 500, 22), .Font = New Font("Tahoma", 11, FontStyle.Bold)}
+        Me.panelFamilias = New PanelTactil2017.PanelTactil With {.Name = "panelFamilias", .Bounds = New Rectangle(10, 22, 500, 70), .NumColumnasPanelInterno = 5}
+        Me.lblSalon = New Label With {.Name = "lblSalon", .Bounds = New Rectangle(520, 0, 480, 22), .Font = New Font("Tahoma", 11, FontStyle.Bold)}
+        Me.Panel_tactil_salones = New PanelTactil2017.PanelTactil With {.Name = "Panel_tactil_salones", .Bounds = New Rectangle(520, 22, 480, 70), .NumColumnasPanelInterno = 5}
+        Me.gridProductos = Rejilla("gridProductos", New Rectangle(10, 100, 500, 300))
+        Me.gridSeleccionados = Rejilla("gridSeleccionados", New Rectangle(520, 100, 480, 300))
+        Me.Label12 = New Label With {.Name = "Label12", .Text = "Precio en el salón elegido", .Bounds = New Rectangle(520, 405, 480, 20)}
         Me.codSeleccionados = Columna("codSeleccionados", "Código", True)
         Me.NomSalon = Columna("NomSalon", "Producto", True)
         Me.descuento = Columna("descuento", "Clase", False)
@@ -106,29 +106,29 @@ Partial Class frmPrecioSalones
         Me.NombreSel = Columna("NombreSel", "Salón", True)
         Me.CantKg = Columna("CantKg", "CantKg", False)
         Me.Cantidad = Columna("Cantidad", "Cantidad", False)
-        Me.frGuardar = New Panel With {.Size = New Size(480, 130), .Visible = False}
-        Me.frPrecioNuevo = New Panel With {.Bounds = New Rectangle(0, 0, 480, 40), .Visible = False}
-        Me.Label3 = New Label With {.Text = "Precio", .Bounds = New Rectangle(0, 8, 60, 20)}
-        Me.txtDescuento = New TextBox With {.Bounds = New Rectangle(60, 5, 100, 22)}
-        Me.cmdContinuar = New Button With {.Text = "Continuar", .Bounds = New Rectangle(170, 2, 100, 30)}
+        Me.frGuardar = New Panel With {.Name = "frGuardar", .Size = New Size(480, 130), .Visible = False}
+        Me.frPrecioNuevo = New Panel With {.Name = "frPrecioNuevo", .Bounds = New Rectangle(0, 0, 480, 40), .Visible = False}
+        Me.Label3 = New Label With {.Name = "Label3", .Text = "Precio", .Bounds = New Rectangle(0, 8, 60, 20)}
+        Me.txtDescuento = New TextBox With {.Name = "txtDescuento", .Bounds = New Rectangle(60, 5, 100, 22)}
+        Me.cmdContinuar = New Button With {.Name = "cmdContinuar", .Text = "Continuar", .Bounds = New Rectangle(170, 2, 100, 30)}
         Me.frPrecioNuevo.Controls.AddRange(New Control() {Me.Label3, Me.txtDescuento, Me.cmdContinuar})
-        Me.cmdAceptarDescuento = New Button With {.Text = "Guardar", .Bounds = New Rectangle(0, 50, 230, 50)}
-        Me.cmdCancelarDescuento = New Button With {.Text = "Cancelar", .Bounds = New Rectangle(240, 50, 230, 50)}
+        Me.cmdAceptarDescuento = New Button With {.Name = "cmdAceptarDescuento", .Text = "Guardar", .Bounds = New Rectangle(0, 50, 230, 50)}
+        Me.cmdCancelarDescuento = New Button With {.Name = "cmdCancelarDescuento", .Text = "Cancelar", .Bounds = New Rectangle(240, 50, 230, 50)}
         Me.frGuardar.Controls.AddRange(New Control() {Me.frPrecioNuevo, Me.cmdAceptarDescuento, Me.cmdCancelarDescuento})
-        Me.frBusquedas = New Panel With {.Bounds = New Rectangle(10, 410, 500, 60)}
-        Me.Label8 = New Label With {.Text = "Código (F10)", .Bounds = New Rectangle(0, 5, 90, 20)}
+        Me.frBusquedas = New Panel With {.Name = "frBusquedas", .Bounds = New Rectangle(10, 410, 500, 60)}
+        Me.Label8 = New Label With {.Name = "Label8", .Text = "Código (F10)", .Bounds = New Rectangle(0, 5, 90, 20)}
         Me.ct_buscar_n = New TextBox With {.Name = "ct_buscar_n", .Bounds = New Rectangle(95, 2, 150, 22)}
-        Me.Label7 = New Label With {.Text = "Nombre (F11)", .Bounds = New Rectangle(0, 33, 90, 20)}
+        Me.Label7 = New Label With {.Name = "Label7", .Text = "Nombre (F11)", .Bounds = New Rectangle(0, 33, 90, 20)}
         Me.ct_buscar_c = New TextBox With {.Name = "ct_buscar_c", .Bounds = New Rectangle(95, 30, 150, 22)}
         Me.frBusquedas.Controls.AddRange(New Control() {Me.Label8, Me.ct_buscar_n, Me.Label7, Me.ct_buscar_c})
-        Me.PanelTeclado = New Panel With {.Bounds = New Rectangle(10, 475, 500, 190)}
+        Me.PanelTeclado = New Panel With {.Name = "PanelTeclado", .Bounds = New Rectangle(10, 475, 500, 190)}
         Dim teclas = "1234567890QWERTYUIOPASDFGHJKLÑZXCVBNM. "
         For i = 0 To teclas.Length - 1
             Dim b As New Button With {.Text = teclas(i), .Tag = CStr(teclas(i)), .Bounds = New Rectangle((i Mod 10) * 49, (i \ 10) * 46, 46, 42), .TabStop = False}
             Me.PanelTeclado.Controls.Add(b)
             AddHandler b.Click, AddressOf cmd_numero_Click
         Next
-        Me.cmdSalirAlta = New Button With {.Text = "Salir", .Bounds = New Rectangle(520, 600, 480, 60)}
+        Me.cmdSalirAlta = New Button With {.Name = "cmdSalirAlta", .Text = "Salir", .Bounds = New Rectangle(520, 600, 480, 60)}
         Me.frAlta.Controls.AddRange(New Control() {Me.lblFamilia, Me.panelFamilias, Me.lblSalon, Me.Panel_tactil_salones, Me.gridProductos,
             Me.Label12, Me.gridSeleccionados, Me.frGuardar, Me.frBusquedas, Me.PanelTeclado, Me.cmdSalirAlta})
         Me.ClientSize = New Size(1008, 729)
@@ -138,8 +138,8 @@ Partial Class frmPrecioSalones
         Me.StartPosition = FormStartPosition.CenterScreen
     End Sub
 
-    Private Function Rejilla(sitio As Rectangle) As DataGridView
-        Return New DataGridView With {.Bounds = sitio, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .ReadOnly = True,
+    Private Function Rejilla(nombre As String, sitio As Rectangle) As DataGridView
+        Return New DataGridView With {.Name = nombre, .Bounds = sitio, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .ReadOnly = True,
             .RowHeadersVisible = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .BackgroundColor = Color.White,
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
     End Function
