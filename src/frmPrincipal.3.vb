@@ -38,8 +38,8 @@ Partial Public Class frmPrincipal
         PantallaInicial()
     End Sub
 
-    ''' <summary>Shows the overview of the price lists with Nuevo and Salir.</summary>
-    Sub PantallaInicial()
+    ''' <summary>Shows the overview of the price lists, as they stand, with Nuevo and Salir; Volver and Cancelar come back to it.</summary>
+    Sub PantallaInicial() Handles bt_volverlista.Click, bt_cancelar.Click
         Dim ds As New DataSet
         Dim adaptador As New OleDbDataAdapter("SELECT Codigo_lista, Nombre_lista, Fecha_vigencia_desde, Fecha_vigencia_hasta, Terminal FROM " & Tabla_lista & " ORDER BY Codigo_lista", conexion)
         adaptador.Fill(ds, Tabla_lista)

@@ -183,7 +183,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Returns from list editing to the list overview and restores its buttons.
     ''' </summary>
-    Private Sub Bt_volverlista_Click(sender As Object, e As EventArgs) Handles bt_volverlista.Click, bt_cancelar.Click
+    Private Sub Bt_volverlista_Click(sender As Object, e As EventArgs)
         Panel_lista.Visible = False
         panel_listaprecios.Visible = True
         bt_volverlista.Visible = False

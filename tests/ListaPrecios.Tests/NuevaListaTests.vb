@@ -48,6 +48,8 @@ Public Class NuevaListaTests
         Assert.Equal("1", Control(Of Label)(formulario, "lb_codigolista").Text)
         Assert.True(Control(Of Panel)(formulario, "Panel_productosincluidos").Visible)
         Assert.True(Control(Of Timer)(formulario, "Timer_anadirproductos").Enabled)
+        Control(Of Button)(formulario, "bt_volverlista").PerformClick()
+        Assert.Equal({"Verano"}, Nombres(Control(Of DataGridView)(formulario, "grid_listas"), "Nombre_lista"))
         formulario.Close()
     End Sub
 
