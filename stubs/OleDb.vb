@@ -54,7 +54,8 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>
         ''' Reads a query into a table. Columns declared FECHA hold dates as text in the current
-        ''' culture and come back as dates. An unaliased expression column is named as Jet names
+        ''' culture and come back as dates; a text with no date part is a time with no date, as Jet
+        ''' keeps it. An unaliased expression column is named as Jet names
         ''' it: Expr1000 for the first column, Expr1001 for the second, and so on.
         ''' </summary>
         Friend Function Consultar(sql As String) As DataTable
@@ -75,7 +76,7 @@ Namespace Global.System.Data.OleDb
                         fila(i) = lector.GetValue(i)
                         If TypeOf fila(i) Is String AndAlso lector.GetDataTypeName(i).ToUpper() = "FECHA" Then
                             Dim fecha As Date
-                            fila(i) = If(Date.TryParse(fila(i), fecha), CObj(fecha), DBNull.Value)
+                            fila(i) = If(Date.TryParse(fila(i), Globalization.CultureInfo.CurrentCulture, Globalization.DateTimeStyles.NoCurrentDateDefault, fecha), CObj(fecha), DBNull.Value)
                         End If
                     Next
                     filas.Add(fila)

@@ -93,9 +93,10 @@ Public Class NuevaListaTests
         Llamar(formulario, "grid_listas_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal("Verano", Control(Of TextBox)(formulario, "Txt_nombrelista").Text)
         Assert.Equal("2", Control(Of TextBox)(formulario, "txtTerminal").Text)
+        Assert.Equal("9:00:00 AM", Control(Of TextBox)(formulario, "DateTimePicker_horadesde").Text)
         Control(Of TextBox)(formulario, "Txt_nombrelista").Text = "Verano 2027"
         Assert.Empty(Aceptar(formulario))
-        Assert.Equal("Verano 2027", Valor(con, "SELECT Nombre_lista FROM listas WHERE Codigo_lista = 1"))
+        Assert.Equal("Verano 2027 9:00:00 AM 11:00:00 PM", Valor(con, "SELECT Nombre_lista || ' ' || Hora_desde || ' ' || Hora_hasta FROM listas WHERE Codigo_lista = 1"))
         Assert.True(Control(Of Panel)(formulario, "panel_listaprecios").Visible)
         formulario.Close()
         Dim nuevo = frmPrincipal.Instance(con, "C", "P1", "cat")
