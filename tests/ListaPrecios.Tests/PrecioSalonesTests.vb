@@ -37,7 +37,7 @@ Public Class PrecioSalonesTests
     End Sub
 
     <Fact>
-    Public Sub UnPrecioQueEmpiezaPorPuntoNoCierraLaPantalla()
+    Public Sub UnPrecioTecleadoOPulsadoEnElTecladoDePantallaSigueSiendoUnNumero()
         Dim formulario = Abrir(CrearBD("Salones8.mdb", Datos))
         Pulsar(formulario, "Panel_tactil_salones", "Comedor")
         ClicProducto(formulario, 0)
@@ -47,15 +47,7 @@ Public Class PrecioSalonesTests
         Teclear(precio, ".25")
         Assert.Equal("5.25", precio.Text)
         Assert.Equal(5.25, Control(Of DataGridView)(formulario, "gridSeleccionados").Rows(1).Cells("PrecioSel").Value)
-        formulario.Close()
-    End Sub
-
-    <Fact>
-    Public Sub ElTecladoDePantallaSoloEscribeNumerosEnElPrecio()
-        Dim formulario = Abrir(CrearBD("Salones9.mdb", Datos))
-        Pulsar(formulario, "Panel_tactil_salones", "Comedor")
-        ClicProducto(formulario, 0)
-        Dim precio = Control(Of TextBox)(formulario, "txtDescuento")
+        precio.Text = ""
         precio.Focus()
         For Each tecla In {".", "A", "1", ".", "5", "0", "7"}
             Control(Of Panel)(formulario, "PanelTeclado").Controls.Cast(Of Button).Single(Function(b) b.Text = tecla).PerformClick()
