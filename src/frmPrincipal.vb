@@ -21,10 +21,10 @@ Partial Public Class frmPrincipal
             Txt_nombrelista.Text = Reader("Nombre_lista")
             DateTimePicker_desde.Value = Reader("Fecha_vigencia_desde")
             DateTimePicker_hasta.Value = Reader("Fecha_vigencia_hasta")
-            DateTimePicker_horadesde.Text = Reader("Hora_desde")
-            DateTimePicker_horahasta.Text = Reader("Hora_hasta")
+            DateTimePicker_horadesde.Text = IIf(IsDBNull(Reader("Hora_desde")), NuloTxt, Reader("Hora_desde"))
+            DateTimePicker_horahasta.Text = IIf(IsDBNull(Reader("Hora_hasta")), NuloTxt, Reader("Hora_hasta"))
             lb_codigolista.Text = Reader("Codigo_lista")
-            Terminal = CInt(IIf(IsDBNull(Reader("Terminal")), "", Reader("Terminal")))
+            Terminal = CInt(IIf(IsDBNull(Reader("Terminal")), 0, Reader("Terminal")))
             lblTerminal.Text = "Terminal:" & Terminal
             lblTerminal.Visible = True
         End If
@@ -272,13 +272,14 @@ Partial Public Class frmPrincipal
                     bt_anadirproductos.Visible = True
 
                     Dim Sql_EnviarAPanel As String = ""
-                    ' The code is read back by list name, and the first row with that name wins.
-                    Sql_EnviarAPanel = "SELECT * FROM " & Tabla_lista & " WHERE  Nombre_lista='" & Replace(Txt_nombrelista.Text, "'", "''") & "'"
+                    ' The new list is read back by its code, since an older list may have the same name.
+                    Sql_EnviarAPanel = "SELECT * FROM " & Tabla_lista & " WHERE  Codigo_lista=" & NuevoCodigo
                     Reader = ConsultaBD_DataTableReader(Sql_EnviarAPanel)
                     If Reader.Read = True Then
                         lb_codigolista.Text = Reader("Codigo_lista")
                     End If
                     codigolista = Val(lb_codigolista.Text)
+                    LB_Lista = codigolista
                     cargardatoslista()
                     bt_cancelar.Visible = False
                     bt_aceptar.Visible = False

@@ -50,6 +50,15 @@ Public Class NuevaListaTests
         Assert.True(Control(Of Timer)(formulario, "Timer_anadirproductos").Enabled)
         Control(Of Button)(formulario, "bt_volverlista").PerformClick()
         Assert.Equal({"Verano"}, Nombres(Control(Of DataGridView)(formulario, "grid_listas"), "Nombre_lista"))
+        ' A second list of the same name, made after opening the first, shows its own code.
+        Llamar(formulario, "grid_listas_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(0, 0))
+        Control(Of Button)(formulario, "bt_volverlista").PerformClick()
+        Control(Of Button)(formulario, "cmdnuevo").PerformClick()
+        Control(Of TextBox)(formulario, "Txt_nombrelista").Text = "Verano"
+        Control(Of TextBox)(formulario, "txtTerminal").Text = "3"
+        Aceptar(formulario)
+        Assert.Equal("2", Control(Of Label)(formulario, "lb_codigolista").Text)
+        Assert.Equal("3", Control(Of TextBox)(formulario, "txtTerminal").Text)
         formulario.Close()
     End Sub
 
@@ -88,7 +97,8 @@ Public Class NuevaListaTests
 
     <Fact>
     Public Sub EditaUnaListaDelResumenYVuelveAEl()
-        Dim con = CrearBD("Lista4.mdb", "INSERT INTO listas VALUES (1, 'Verano', '1/1/2026', '1/1/2026', '12/31/2026', '9:00 AM', '11:00 PM', 2);")
+        Dim con = CrearBD("Lista4.mdb", "INSERT INTO listas VALUES (1, 'Verano', '1/1/2026', '1/1/2026', '12/31/2026', '9:00 AM', '11:00 PM', 2)," &
+                          " (2, 'Otoño', '1/1/2026', '1/1/2026', '12/31/2026', '9:00 AM', '11:00 PM', NULL);")
         Dim formulario = Abrir(con)
         Llamar(formulario, "grid_listas_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal("Verano", Control(Of TextBox)(formulario, "Txt_nombrelista").Text)
@@ -98,6 +108,9 @@ Public Class NuevaListaTests
         Assert.Empty(Aceptar(formulario))
         Assert.Equal("Verano 2027 9:00:00 AM 11:00:00 PM", Valor(con, "SELECT Nombre_lista || ' ' || Hora_desde || ' ' || Hora_hasta FROM listas WHERE Codigo_lista = 1"))
         Assert.True(Control(Of Panel)(formulario, "panel_listaprecios").Visible)
+        Llamar(formulario, "grid_listas_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(0, 1))
+        Assert.Equal("Otoño", Control(Of TextBox)(formulario, "Txt_nombrelista").Text)
+        Assert.Equal("0", Control(Of TextBox)(formulario, "txtTerminal").Text)
         formulario.Close()
         Dim nuevo = frmPrincipal.Instance(con, "C", "P1", "cat")
         Assert.NotSame(formulario, nuevo)
