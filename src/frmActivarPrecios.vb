@@ -103,10 +103,10 @@ Public Class frmActivarPrecios
     ''' <remarks></remarks>
     Public Shared ReadOnly Property Instance(ByVal conexion As System.Data.OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String) As frmActivarPrecios
         Get
-            ' The arguments are only used on the first call. Later calls bring the open form
-            ' forward and ignore them. The reference is cleared only by the Salir button and after
-            ' a price list is activated.
-            If m_frmInstance Is Nothing Then
+            ' The arguments are only used when a form is built. Later calls bring the open form
+            ' forward and ignore them. The reference is cleared by the Salir button and after a
+            ' price list is activated; a form closed any other way is disposed and is built again.
+            If m_frmInstance Is Nothing OrElse m_frmInstance.IsDisposed Then
                 m_frmInstance = New frmActivarPrecios(conexion, disco, proc, idiomaTrad)
             Else
                 m_frmInstance.Activate()

@@ -31,7 +31,12 @@ Public Class ActivarPreciosTests
         Assert.Equal(0L, rejilla.Rows(0).Cells("numProd").Value)
         Assert.Equal(2L, rejilla.Rows(1).Cells("numProd").Value)
         Assert.Equal(Date.Today.AddDays(-1).ToString("dd/MM/yyyy"), rejilla.Rows(1).Cells("desde").Value)
-        Control(Of Button)(formulario, "bt_salir").PerformClick()
+        ' Closed from the window's close box, not Salir: the next call builds a new form.
+        formulario.Close()
+        Dim otra = frmActivarPrecios.Instance(CrearBD("Activar2.mdb"), "C", "P1", "")
+        Assert.False(otra.IsDisposed)
+        otra.Show()
+        Control(Of Button)(otra, "bt_salir").PerformClick()
     End Sub
 
     <Fact>
