@@ -17,7 +17,7 @@ Partial Public Class frmPrecioSalones
         Dim controlTeclado As Button
         controlTeclado = tecla
 
-        If controlTeclado.Tag.Length > 1 Then
+        If controlTeclado.Tag.Length > 1 Or controlTeclado.Tag = "B" Or controlTeclado.Tag = "S" Then
             If controlTeclado.Tag = "B" Then
                 codigo_tecla = 8
             ElseIf controlTeclado.Tag = "S" Then

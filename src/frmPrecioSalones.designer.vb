@@ -122,9 +122,11 @@ Partial Class frmPrecioSalones
         Me.ct_buscar_c = New TextBox With {.Name = "ct_buscar_c", .Bounds = New Rectangle(95, 30, 150, 22)}
         Me.frBusquedas.Controls.AddRange(New Control() {Me.Label8, Me.ct_buscar_n, Me.Label7, Me.ct_buscar_c})
         Me.PanelTeclado = New Panel With {.Name = "PanelTeclado", .Bounds = New Rectangle(10, 475, 500, 190)}
-        Dim teclas = "1234567890QWERTYUIOPASDFGHJKLÑZXCVBNM. "
+        ' EscribirTeclado reads the tags B and S as backspace and space, so those two letters have no key.
+        Dim teclas = "1234567890QWERTYUIOPADFGHJKLÑZXCVNM.BS"
         For i = 0 To teclas.Length - 1
-            Dim b As New Button With {.Text = teclas(i), .Tag = CStr(teclas(i)), .Bounds = New Rectangle((i Mod 10) * 49, (i \ 10) * 46, 46, 42), .TabStop = False}
+            Dim b As New Button With {.Text = If(teclas(i) = "B"c, "Borrar", If(teclas(i) = "S"c, "Espacio", teclas(i))), .Tag = CStr(teclas(i)),
+                .Bounds = New Rectangle((i Mod 10) * 49, (i \ 10) * 46, If(teclas(i) = "S"c, 95, 46), 42), .TabStop = False}
             Me.PanelTeclado.Controls.Add(b)
             AddHandler b.Click, AddressOf cmd_numero_Click
         Next

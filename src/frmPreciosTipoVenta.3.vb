@@ -15,7 +15,7 @@ Partial Public Class frmPreciosTipoVenta
             cajaActiva.SelectionStart = cajaActiva.Text.Length
             Dim boton As Button = tecla
 
-            If boton.Tag.Length > 1 Then
+            If boton.Tag.Length > 1 Or boton.Tag = "B" Or boton.Tag = "I" Then
                 If boton.Tag = "B" Then
                     car = Keys.Back
                 Else

@@ -53,6 +53,8 @@ Public Class PrecioSalonesTests
             Control(Of Panel)(formulario, "PanelTeclado").Controls.Cast(Of Button).Single(Function(b) b.Text = tecla).PerformClick()
         Next
         Assert.Equal("1.50", precio.Text)
+        Control(Of Panel)(formulario, "PanelTeclado").Controls.Cast(Of Button).Single(Function(b) b.Text = "Borrar").PerformClick()
+        Assert.Equal("1.5", precio.Text)
         formulario.Close()
     End Sub
 

@@ -86,7 +86,11 @@ Public Class TiposVentaTests
     Public Sub BuscaPorNombreAlEscribirYPorNumeroConIntro()
         Dim formulario = Abrir(CrearBD("Tipos6.mdb", Datos))
         Dim productos = Control(Of DataGridView)(formulario, "gridProductos")
-        Control(Of TextBox)(formulario, "ct_buscar_n").Text = "rve"
+        Dim nombre = Control(Of TextBox)(formulario, "ct_buscar_n")
+        nombre.Focus()
+        nombre.Text = "rvex"
+        Control(Of Button)(formulario, "Button9").PerformClick() ' the keypad's wide key tagged B: backspace
+        Assert.Equal("rve", nombre.Text)
         Assert.Equal({"Cerveza"}, Nombres(productos, "Nombre"))
         Dim numero = Control(Of TextBox)(formulario, "ct_buscar_c")
         numero.Text = "1"
