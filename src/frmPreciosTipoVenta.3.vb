@@ -125,7 +125,7 @@ Partial Public Class frmPreciosTipoVenta
     Private Sub mostrarSeleccionados()
         ' Inner joins keep only products assigned to a sale type that exists in tiporeserva. A
         ' product gets one row per assigned sale type.
-        Dim str = "Select C.codigo,c.Descripcion as Nombre, c.Pr_1 as Precio,c.pr_2 as Precio2, c.pr_3 as Precio3,pr_4, c.familia, at.c40 as descuento, t.nombre as Nomsalon " +
+        Dim str = "Select C.codigo,c.Descripcion as Nombre, c.Pr_1 as Precio,c.pr_2 as Precio2, c.pr_3 as Precio3,pr_4, c.familia, at.c40 as descuento, t.nombre as Nomsalon, t.cod as salon " +
          " from catalogo c " +
          " inner join articulostipoventa at on at.codigoart=c.codigo " +
          " inner join tiporeserva t on t.cod=at.codigo_tipventa " +
@@ -142,7 +142,7 @@ Partial Public Class frmPreciosTipoVenta
             gridSeleccionados.Rows(fila).Cells(familia.Name).Value = dt(familia.Name)
             gridSeleccionados.Rows(fila).Cells(descuento.Name).Value = dt(descuento.Name)
             gridSeleccionados.Rows(fila).Cells(NomTipoVenta.Name).Value = dt(NomTipoVenta.Name)
-            gridSeleccionados.Rows(fila).Cells(TipoVentaSel.Name).Value = descuentoString(dt(NomTipoVenta.Name))
+            gridSeleccionados.Rows(fila).Cells(TipoVentaSel.Name).Value = descuentoString(dt(TipoVentaSel.Name))
 
         End While
         dt.Close()

@@ -42,5 +42,6 @@ CREATE TABLE Catalogo (Codigo INTEGER, Descripcion TEXT, Pr_1 REAL, Pr_2 REAL, P
 CREATE TABLE Ofertraf (codigoart INTEGER, pre1 REAL);
 CREATE TABLE tiporeserva (cod TEXT, nombre TEXT);
 CREATE TABLE tiposventaprecios (codigo INTEGER, numero INTEGER, c40 TEXT, nomsalon TEXT);
-CREATE VIEW articulostipoventa AS SELECT numero AS codigoart, nomsalon AS codigo_tipventa, c40 FROM tiposventaprecios;
+CREATE VIEW articulostipoventa AS SELECT v.numero AS codigoart, t.cod AS codigo_tipventa, v.c40
+    FROM tiposventaprecios v JOIN tiporeserva t ON t.nombre = v.nomsalon;
 CREATE TABLE promociones (codigo INTEGER);

@@ -20,5 +20,5 @@ INSERT INTO familias VALUES (1, 'Bebidas', 1, '', '', ''), (2, 'Comidas', 2, '',
 INSERT INTO Catalogo VALUES (1, 'Agua', 1.2, 1.2, 1.2, 1.2, 1, 1, 0), (2, 'Cerveza', 2.2, 2.4, 2.4, 2.4, 2, 1, 0),
     (3, 'Bocadillo', 4.5, 4.8, 4.8, 4.8, 1, 2, 0), (4, 'Pizza', 9.0, 9.5, 9.5, 9.5, 1, 2, 0), (5, 'Antiguo', 1.0, 1.0, 1.0, 1.0, 1, 2, 1);
 INSERT INTO Ofertraf VALUES (2, 2.0);
-INSERT INTO tiporeserva VALUES ('LOCAL', 'LOCAL'), ('PARA LLEVAR', 'PARA LLEVAR'), ('RECOGIDA', 'RECOGIDA'), ('PEDIDOS', 'PEDIDOS');
+INSERT INTO tiporeserva VALUES ('1', 'LOCAL'), ('0', 'PARA LLEVAR'), ('2', 'RECOGIDA'), ('3', 'PEDIDOS');
 INSERT INTO tiposventaprecios VALUES (1, 2, '0.5', 'PARA LLEVAR');

@@ -5,7 +5,7 @@ Public Class TiposVentaTests
     Private Const Datos As String = "INSERT INTO familias VALUES (2, 'Comidas', 2, '', '', ''), (1, 'Bebidas', 1, '', '', '');" &
         "INSERT INTO Catalogo VALUES (1, 'Agua', 1.2, 1.2, 1.2, 1.2, 1, 1, 0), (2, 'Cerveza', 2.2, 2.4, 2.4, 2.4, 2, 1, 0)," &
         " (3, 'Bocadillo', 4.5, 4.8, 4.8, 4.8, 1, 2, 0), (4, 'Pizza', 9.0, 9.5, 9.5, 9.5, 1, 2, 0), (5, 'Antiguo', 1.0, 1.0, 1.0, 1.0, 1, 2, 1);" &
-        "INSERT INTO tiporeserva VALUES ('LOCAL', 'LOCAL'), ('PARA LLEVAR', 'PARA LLEVAR');" &
+        "INSERT INTO tiporeserva VALUES ('1', 'LOCAL'), ('0', 'PARA LLEVAR');" &
         "INSERT INTO tiposventaprecios VALUES (1, 2, '0.5', 'PARA LLEVAR');"
 
     Private Const Guardado As String = "SELECT group_concat(codigo || ' ' || numero || ' ' || c40 || ' ' || nomsalon, '|') FROM (SELECT * FROM tiposventaprecios ORDER BY codigo)"
@@ -23,6 +23,7 @@ Public Class TiposVentaTests
         Dim seleccionados = Control(Of DataGridView)(formulario, "gridSeleccionados")
         Assert.Equal({"Cerveza"}, Nombres(seleccionados, "Nombre"))
         Assert.Equal({"PARA LLEVAR"}, Nombres(seleccionados, "Nomsalon"))
+        Assert.Equal({"Llevar"}, Nombres(seleccionados, "salon"))
         Control(Of Button)(formulario, "cmdLLevar").PerformClick()
         Assert.Equal(Color.Yellow, Control(Of Button)(formulario, "cmdLLevar").BackColor)
         Assert.Equal("PARA LLEVAR", Control(Of Label)(formulario, "lblSalon").Text)
