@@ -252,7 +252,7 @@ Partial Public Class frmPrecioSalones
             consulta = ""
             consulta = "promocion.codPromocion  = " & codPromocion & ", "
             consulta = consulta & "promocion.codigoProducto  = " & fila.Cells(CADENA_COD_PRODUCTO).Value & ", "
-            consulta = consulta & "promocion.Precio  = " & fila.Cells(CADENA_PRECIO).Value & ", "
+            consulta = consulta & "promocion.Precio  = '" & fila.Cells(CADENA_PRECIO).Value & "', "
             consulta = consulta & "promocion.codDetallepromocion  = " & fila.Cells(CADENA_COD_DETALLE_PROMO).Value & ", "
             ' The salon column is always written as 0 here, whatever the row's salon is.
             consulta = consulta & "promocion.salon  = 0"

@@ -33,6 +33,17 @@ Public Class PrecioSalonesTests
         Control(Of TextBox)(formulario, "txtDescuento").Text = "2"
         Control(Of Button)(formulario, "cmdAceptarDescuento").PerformClick()
         Assert.Equal("1 102 2.5 2|2 101 3.75 1|3 102 2.0 1", Valor(con, "SELECT group_concat(codPromocion || ' ' || codigoProducto || ' ' || Precio || ' ' || codDetallepromocion, '|') FROM (SELECT * FROM promocion ORDER BY codPromocion)"))
+        ' A price with a decimal comma, in a culture that writes it so, is saved too.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            ClicProducto(formulario, 2)
+            Control(Of TextBox)(formulario, "txtDescuento").Text = "1,5"
+            Control(Of Button)(formulario, "cmdAceptarDescuento").PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal(1L, Valor(con, "SELECT COUNT(*) FROM promocion WHERE codigoProducto = 110 AND codDetallepromocion = 1"))
         formulario.Close()
     End Sub
 
