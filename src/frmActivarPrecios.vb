@@ -179,11 +179,14 @@ Public Class frmActivarPrecios
                 If filename.Length > 0 Then
 
                     Dim Conex As String = My.Resources.CADENA_ACCES & filename
+                    Dim anterior = conexionLocal
                     conexionLocal = New OleDb.OleDbConnection(Conex)
 
                     Try
                         conexionLocal.Open()
                     Catch ex As Exception
+                        conexionLocal = anterior
+                        Throw
                     End Try
 
                 End If

@@ -135,13 +135,15 @@ Partial Public Class frmPrecioSalones
                 Dim datasource As String
                 If sFilePath.Length > 0 Then
                     datasource = "Provider=Microsoft.ACE.OLEDB.12.0;DATA SOURCE=" & sFilePath
-                    ' This replaces the main connection. If Open throws, the new connection stays
-                    ' assigned in its closed state and no message is shown.
+                    ' This replaces the main connection. If Open throws, the previous connection is
+                    ' put back and the error goes to the message below.
+                    Dim anterior = Me.conexionMDB
                     Me.conexionMDB = New OleDb.OleDbConnection(datasource)
                     Try
                         Me.conexionMDB.Open()
                     Catch ex As Exception
-
+                        Me.conexionMDB = anterior
+                        Throw
                     End Try
                 End If
             Catch Ex As Exception

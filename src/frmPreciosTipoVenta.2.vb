@@ -197,11 +197,14 @@ Partial Public Class frmPreciosTipoVenta
                     cad = "provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & basedatos
                     ' Only Me.conexion is replaced. c_cn, clr and nrm keep the connection they
                     ' were built with, and _bd keeps the earlier name.
+                    Dim anterior = Me.conexion
                     Me.conexion = New OleDbConnection(cad)
                     Try
-                        ' An open failure is ignored, so conexion may be left closed after this.
+                        ' An open failure puts the previous connection back and goes to the message below.
                         Me.conexion.Open()
                     Catch ex As Exception
+                        Me.conexion = anterior
+                        Throw
                     End Try
                 End If
             Catch Ex As Exception

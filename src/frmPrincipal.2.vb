@@ -293,12 +293,15 @@ Partial Public Class frmPrincipal
                     Dim strcnx As String
                     strcnx = "Provider=" + "Microsoft.Jet.OLEDB.4.0" + ";" + "Data Source" + "=" + basedatos
 
+                    Dim anterior = conexion
                     conexion = New OleDbConnection(strcnx)
 
-                    ' An open failure is swallowed, leaving conexion assigned but closed.
+                    ' An open failure puts the previous connection back and goes to the message below.
                     Try
                         conexion.Open()
                     Catch ex As Exception
+                        conexion = anterior
+                        Throw
                     End Try
 
                 End If
@@ -361,7 +364,7 @@ Partial Public Class frmPrincipal
         Me.Width = ancho_form
         Me.Height = alto_form
 
-        redimen.CambiarTamaño(Me, ancho_form, alto_form, ancho_actual, alto_actual, True)
+        redimen.CambiarTamaño(Me, ancho_actual, alto_actual, ancho_form, alto_form, True)
 
         ancho_form = Me.Width
         alto_form = Me.Height
