@@ -235,8 +235,8 @@ Partial Public Class frmPrecioSalones
 
         While consulta.Read
 
-            If consulta.Item("id").ToString.Length > 0 Then
-                colorfondo = Color.FromArgb(255, Color.FromArgb(consulta.Item("id")))
+            If consulta.Item("color").ToString.Length > 0 Then
+                colorfondo = Color.FromArgb(255, Color.FromArgb(consulta.Item("color")))
             Else
                 ' i counts every family, not only those without a color, so the fallback cycles by
                 ' position. For example, the fifth family (i = 4) gets color 0, which is fr_Zoom4.

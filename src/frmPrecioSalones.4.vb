@@ -30,6 +30,7 @@ Partial Public Class frmPrecioSalones
         Dim cod As String
         If c.Valor Is Nothing Then
             cod = Todos
+            cargar_grid_productos()
         Else
             Dim obj = CType(c.Valor, FamiliaObj)
             cod = obj.codigo
@@ -47,7 +48,8 @@ Partial Public Class frmPrecioSalones
             Return 0
         End If
         Try
-
+            ' A quote in the text is doubled, as the filter expression writes it.
+            valor = Replace(valor, "'", "''")
             Dim strFilter As String = String.Empty
             ' campo is matched without regard to case.
             Dim aux As String = UCase(campo)

@@ -10,6 +10,7 @@ Partial Public Class frmPreciosTipoVenta
         Dim cod As String
         If objeto.Valor Is Nothing Then
             cod = 0
+            mostrarPrecios()
         Else
             Dim obj As FamiliaObj = objeto.Valor
             cod = obj.codigo
@@ -24,12 +25,13 @@ Partial Public Class frmPreciosTipoVenta
             Return 0
         End If
         Try
-
+            ' A quote in the text is doubled, as the filter expression writes it.
+            valor = Replace(valor, "'", "''")
             Dim filtro As String = String.Empty
             Select Case UCase(campo)
                 Case "CODIGOBARRA"
                     If valor <> "0" Then
-                        filtro = "CODIGOBARRA='" + valor
+                        filtro = "CODIGOBARRA='" + valor + "'"
                     End If
                 Case "NOMBRE"
                     If valor <> "" Then
