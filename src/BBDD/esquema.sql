@@ -26,7 +26,7 @@ CREATE TABLE precio_activado (CodigoPrecio INTEGER);
 -- Products, classes, families and salons (Precio por salón)
 CREATE TABLE clase (cod_clase INTEGER, nombre_clase TEXT);
 CREATE TABLE producto (cod_producto INTEGER, nombre TEXT, cod_clase INTEGER, grupo INTEGER, fuera_venta BOOLEAN, precio REAL);
-CREATE TABLE grupo (id INTEGER, cod_grupo INTEGER, nombre_grupo TEXT, color_grupo TEXT, color TEXT);
+CREATE TABLE grupo (cod_grupo INTEGER, nombre_grupo TEXT, color_grupo TEXT, color TEXT);
 CREATE TABLE salon (Codigo INTEGER, Nombre TEXT, cod_salon INTEGER, nombre_salon TEXT, color_salon TEXT, capacidad INTEGER,
     color TEXT, cod_grupo TEXT, nombre_grupo TEXT, color_grupo TEXT, seleccionado_t BOOLEAN);
 CREATE TABLE promocion (codPromocion INTEGER, codigoProducto INTEGER, Precio REAL, codDetallepromocion INTEGER, salon INTEGER);

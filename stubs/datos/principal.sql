@@ -4,7 +4,7 @@ INSERT INTO Configuracion VALUES ('C', 'P1', NULL);
 INSERT INTO Resolucion VALUES (1024, 768);
 INSERT INTO colores VALUES ('hijo', -657931), ('barras', -12156236), ('foco', -4144960), ('resalto', -1468806), ('textbox', -1);
 INSERT INTO clase VALUES (1, 'Bebidas'), (2, 'Cocina'), (7, 'Interno');
-INSERT INTO grupo VALUES (NULL, 1, 'Refrescos', '', ''), (NULL, 2, 'Cafés', '', ''), (NULL, 3, 'Platos', '', '');
+INSERT INTO grupo VALUES (1, 'Refrescos', '', ''), (2, 'Cafés', '', ''), (3, 'Platos', '', '');
 INSERT INTO producto VALUES (101, 'Agua mineral', 1, 1, 0, 1.2), (102, 'Cola', 1, 1, 0, 2.0), (103, 'Naranjada', 1, 1, 0, 2.1),
     (201, 'Café solo', 1, 2, 0, 1.3), (202, 'Cortado', 1, 2, 0, 1.5), (301, 'Paella', 2, 3, 0, 12.5),
     (302, 'Tortilla', 2, 3, 0, 6.0), (303, 'Ensalada', 2, 3, 1, 7.0), (901, 'Envase', 7, 3, 0, 0.1);

@@ -3,7 +3,7 @@ Imports Lista_Precios
 Public Class PrecioSalonesTests
 
     Private Const Datos As String = "INSERT INTO clase VALUES (1, 'Bebidas'), (2, 'Cocina'), (7, 'Interno');" &
-        "INSERT INTO grupo VALUES (NULL, 1, 'Refrescos', '', ''), (NULL, 3, 'Platos', '', '');" &
+        "INSERT INTO grupo VALUES (1, 'Refrescos', '', ''), (3, 'Platos', '', '');" &
         "INSERT INTO producto VALUES (101, 'Agua', 1, 1, 0, 1.2), (102, 'Cola', 1, 1, 0, 2.0), (110, 'Naranjada', 1, 1, 0, 2.1)," &
         " (301, 'Paella', 2, 3, 0, 12.5), (303, 'Ensalada', 2, 3, 1, 7.0), (901, 'Envase', 7, 3, 0, 0.1);" &
         "INSERT INTO salon VALUES (1, 'Comedor', 1, 'Comedor', '', 60, '', '1', 'Comedor', '', 0), (2, 'Terraza', 2, 'Terraza', '', 40, '', '2', 'Terraza', '', 0);" &
