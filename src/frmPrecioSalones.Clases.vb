@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Utilidades
+Imports UtilidadesNet
 
 Partial Public Class frmPrecioSalones
     Inherits Form
