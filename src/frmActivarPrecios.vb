@@ -191,8 +191,7 @@ Public Class frmActivarPrecios
 
                 End If
             Catch Ex As Exception
-                Dim M As DialogResult
-                M = System.Windows.Forms.MessageBox.Show(My.Resources.ERR_AL_ABRIR_BD & Ex.Message)
+                System.Windows.Forms.MessageBox.Show(My.Resources.ERR_AL_ABRIR_BD & Ex.Message)
             End Try
         End If
     End Sub
@@ -270,7 +269,6 @@ Public Class frmActivarPrecios
         'Obtención de los precios
         Dim consulta As String = "Select * from Precios ORDER by Nombre"
         Dim data As DataTableReader = cn.ConsultaBD_DataTableReader(consulta)
-        Dim cont As Integer = 1
 
         Dim activo As Integer
         Dim colorlinea As Color
@@ -411,10 +409,9 @@ Public Class frmActivarPrecios
     End Function
 
     Private Sub Eliminar_bdLocal()
-        Dim eliminado As String = ""
         ' Removes the activation record through Update_BD_Local, then reloads the grid so colours
         ' and the activa values match again.
-        Dim Retorno As Integer = cn.Update_BD_Local(My.Resources.PrecioActivado, My.Resources.borra, "", False, "", False, "", "", "", -1)
+        cn.Update_BD_Local(My.Resources.PrecioActivado, My.Resources.borra, "", False, "", False, "", "", "", -1)
         cargarListas()
     End Sub
 
@@ -422,7 +419,7 @@ Public Class frmActivarPrecios
     Private Sub AddtoRegistroAlbaran(ByVal CodigoPrecio As Long)
         ' The insert text is built from the price code. The grid is reloaded before the caller
         ' closes the form.
-        Dim Retorno As Integer = cn.Update_BD_Local(My.Resources.PrecioActivado, My.Resources.insert & CStr(CodigoPrecio) & My.Resources.ParentesisFinCampos, "", False, "", False, "", "", "", -1)
+        cn.Update_BD_Local(My.Resources.PrecioActivado, My.Resources.insert & CStr(CodigoPrecio) & My.Resources.ParentesisFinCampos, "", False, "", False, "", "", "", -1)
         cargarListas()
 
     End Sub

@@ -52,7 +52,7 @@ Partial Public Class frmPrecioSalones
         e.SuppressKeyPress = True
         Select Case e.KeyValue
             Case 121
-                Dim focus As Boolean = ct_buscar_n.Focus
+                ct_buscar_n.Focus()
             Case 122
                 ct_buscar_c.Focus()
             Case Else
@@ -99,10 +99,9 @@ Partial Public Class frmPrecioSalones
         'ejecutar sentencia
         Dim consulta As New OleDbDataAdapter(sentencia, conexionMDB)
         Dim dc As New DataSet
-        Dim registros As Integer
 
         dc.Reset()
-        registros = consulta.Fill(dc, "productos_salones")
+        consulta.Fill(dc, "productos_salones")
 
         ' Both grids share the same DataTable, so they always show the same rows.
         gridProductos.DataSource = dc.Tables("productos_salones")
@@ -208,16 +207,12 @@ Partial Public Class frmPrecioSalones
         Panel_tactil_salones.MostrarLista(controles_salones)
     End Sub
     Public Sub objPanel_salones_Click(sender As Object, contenedor As PanelTactil2017.ObjetoPanel)
-        Dim valor_salon As String = ""
-        Dim Objp_salon As New PanelTactil2017.ObjetoPanel
-        Objp_salon = contenedor
+        Dim Objp_salon As PanelTactil2017.ObjetoPanel = contenedor
         ' A click without a panel is ignored. CInt throws if the venue code is not numeric.
         If Not contenedor Is Nothing Then
 
             Dim salon_pulsado As Salon = Objp_salon.Valor
-            Dim imprimir As Boolean = False
-            valor_salon = salon_pulsado.codigo
-            codSalonPromoTipo2 = CInt(valor_salon)
+            codSalonPromoTipo2 = CInt(salon_pulsado.codigo)
 
             lblSalon.Text = salon_pulsado.nombre
 
@@ -240,8 +235,7 @@ Partial Public Class frmPrecioSalones
             Else
                 ' i counts every family, not only those without a color, so the fallback cycles by
                 ' position. For example, the fifth family (i = 4) gets color 0, which is fr_Zoom4.
-                Dim x = i Mod 4
-                colorfondo = devolvercolorfamilia(x)
+                colorfondo = devolvercolorfamilia(i Mod 4)
             End If
 
             Dim f As FamiliaObj = New FamiliaObj(consulta.Item("cod_grupo").ToString, consulta.Item("nombre_grupo").ToString, consulta.Item("color_grupo").ToString, consulta.Item("color").ToString)
@@ -275,9 +269,8 @@ Partial Public Class frmPrecioSalones
         'ejecutar sentencia
         Dim consulta As New OleDbDataAdapter(s_sql, conexionMDB)
         Dim dc As New DataSet
-        Dim registros As Integer
         dc.Reset()
-        registros = consulta.Fill(dc, "productos_salones")
+        consulta.Fill(dc, "productos_salones")
         gridProductos.DataSource = dc.Tables("productos_salones")
         origenDatos.DataSource = dc.Tables("productos_salones")
     End Sub

@@ -147,7 +147,7 @@ Partial Public Class frmPrecioSalones
                     End Try
                 End If
             Catch Ex As Exception
-                Dim msg = MessageBox.Show("Cannot read file from disk. Original error: " & Ex.Message)
+                MessageBox.Show("Cannot read file from disk. Original error: " & Ex.Message)
             End Try
 
         Else

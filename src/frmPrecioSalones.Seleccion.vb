@@ -24,8 +24,7 @@ Partial Public Class frmPrecioSalones
 
 #Region "Funciones buscador"
     Private Sub botonFamilia_EventoClick(sender As Object, cv As Object)
-        Dim c As New ObjetoPanel
-        c = cv
+        Dim c As ObjetoPanel = cv
 
         Dim cod As String
         If c.Valor Is Nothing Then
@@ -93,7 +92,7 @@ Partial Public Class frmPrecioSalones
     ''' </summary>
     Private Sub ct_buscar_c_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ct_buscar_c.KeyPress
         If e.KeyChar = Convert.ToChar(ConsoleKey.Enter) Then
-            Dim n = Filtrar_DataGridView("NOMBRE", ct_buscar_c.Text)
+            Filtrar_DataGridView("NOMBRE", ct_buscar_c.Text)
         End If
     End Sub
 
@@ -102,7 +101,7 @@ Partial Public Class frmPrecioSalones
     End Sub
 
     Private Sub ct_buscar_n_TextChanged(sender As Object, e As EventArgs) Handles ct_buscar_n.TextChanged
-        Dim numReg = Filtrar_DataGridView(CADENA_CODIGO, ct_buscar_n.Text)
+        Filtrar_DataGridView(CADENA_CODIGO, ct_buscar_n.Text)
 
     End Sub
 
@@ -119,12 +118,12 @@ Partial Public Class frmPrecioSalones
                     frPrecioNuevo.Visible = True
                     frGuardar.Visible = True
                     cmdSalirAlta.Visible = False
-                    Dim f = txtDescuento.Focus
+                    txtDescuento.Focus()
                 Else
-                    Dim a = MsgBox(ERR_PROD_EN_OTRO_SALON, MsgBoxStyle.Critical, ERR_DATOS_IRREGULARES)
+                    MsgBox(ERR_PROD_EN_OTRO_SALON, MsgBoxStyle.Critical, ERR_DATOS_IRREGULARES)
                 End If
             Else
-                Dim t = MsgBox(ERR_SALON_NO_ELEGIDO, MsgBoxStyle.Critical, CADENA_ERROR)
+                MsgBox(ERR_SALON_NO_ELEGIDO, MsgBoxStyle.Critical, CADENA_ERROR)
             End If
         End If
 
@@ -210,7 +209,7 @@ Partial Public Class frmPrecioSalones
         ' The help file name is the title in lower case with spaces removed. For example, "Precio
         ' Salones" opens Manuales\preciosalones.pdf. Nothing happens if the file is missing.
         If System.IO.File.Exists(Application.StartupPath & "\Manuales\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".pdf") Then
-            Dim p As Process = Process.Start(Application.StartupPath & "\Manuales\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".pdf")
+            Process.Start(Application.StartupPath & "\Manuales\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".pdf")
         End If
     End Sub
     Private Sub cmdSalirAlta_Click(sender As Object, e As EventArgs) Handles cmdSalirAlta.Click
@@ -234,7 +233,7 @@ Partial Public Class frmPrecioSalones
             frGuardar.Visible = False
             cmdSalirAlta.Visible = True
         Else
-            Dim c = MsgBox(ERR_CAMPOS_VACIOS, MsgBoxStyle.OkOnly)
+            MsgBox(ERR_CAMPOS_VACIOS, MsgBoxStyle.OkOnly)
         End If
     End Sub
     ''' <summary>
@@ -251,7 +250,6 @@ Partial Public Class frmPrecioSalones
             ' A new code is read for each row, after the previous insert. Successive rows
             ' therefore get increasing codes.
             Dim codPromocion As Long = obtenerCodigo()
-            consulta = ""
             consulta = "promocion.codPromocion  = " & codPromocion & ", "
             consulta = consulta & "promocion.codigoProducto  = " & fila.Cells(CADENA_COD_PRODUCTO).Value & ", "
             consulta = consulta & "promocion.Precio  = '" & fila.Cells(CADENA_PRECIO).Value & "', "

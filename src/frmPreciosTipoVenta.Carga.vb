@@ -60,7 +60,7 @@ Partial Public Class frmPreciosTipoVenta
         Select Case e.KeyValue
 
             Case Keys.F10
-                Dim h = ct_buscar_n.Focus()
+                ct_buscar_n.Focus()
             Case Keys.F11
                 ct_buscar_c.Focus()
             Case Else
@@ -189,16 +189,12 @@ Partial Public Class frmPreciosTipoVenta
     End Function
 
     Public Sub objPanel_salones_Click(sender As Object, contenedor As PanelTactil2017.ObjetoPanel)
-        Dim str = "Select * from tiposala"
-        Dim obj As New PanelTactil2017.ObjetoPanel
-        obj = contenedor
+        Dim obj As PanelTactil2017.ObjetoPanel = contenedor
         ' A click with no container is ignored. Otherwise the salon code is stored in salon_actual
         ' and its name is shown.
         If contenedor IsNot Nothing Then
             Dim objet As Salon = obj.Valor
-            Dim Ocupado As Boolean = False
-            str = objet.codigo
-            salon_actual = str
+            salon_actual = objet.codigo
             lblSalon.Text = objet.nombre
 
         End If
@@ -248,7 +244,7 @@ Partial Public Class frmPreciosTipoVenta
         Dim das As New OleDbDataAdapter(str, conexion)
         ds.Reset()
 
-        Dim NRegistros As Integer = das.Fill(ds, "articulos")
+        das.Fill(ds, "articulos")
         gridProductos.DataSource = ds.Tables("articulos")
         _oBind.DataSource = ds.Tables("articulos")
 

@@ -208,8 +208,7 @@ Partial Public Class frmPreciosTipoVenta
                     End Try
                 End If
             Catch Ex As Exception
-                Dim mens As DialogResult
-                mens = MessageBox.Show("No se ha podido cargar el archivo " + Ex.Message)
+                MessageBox.Show("No se ha podido cargar el archivo " + Ex.Message)
             End Try
         Else
             ' Cancelling leaves the current connection unchanged.

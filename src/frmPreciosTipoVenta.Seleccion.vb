@@ -6,7 +6,7 @@ Partial Public Class frmPreciosTipoVenta
     Inherits System.Windows.Forms.Form
 
     Private Sub objTeclado_ClickAceptar(objetoP As Object, objetoT As Object)
-        Dim objeto As New ObjetoPanel : objeto = objetoT
+        Dim objeto As ObjetoPanel = objetoT
         Dim cod As String
         If objeto.Valor Is Nothing Then
             cod = 0
@@ -63,7 +63,7 @@ Partial Public Class frmPreciosTipoVenta
     Private Sub ct_buscar_c_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ct_buscar_c.KeyPress
         If e.KeyChar = Convert.ToChar(Keys.Enter) Then
 
-            Dim f = Filtrar_DataGridView("NUMERO", ct_buscar_c.Text)
+            Filtrar_DataGridView("NUMERO", ct_buscar_c.Text)
 
         End If
 
@@ -85,7 +85,7 @@ Partial Public Class frmPreciosTipoVenta
                     frPrecioNuevo.Visible = True
                     frGuardar.Visible = True
                     cmdSalirAlta.Visible = False
-                    Dim f = txtDescuento.Focus
+                    txtDescuento.Focus()
                 Else
                     MsgBox("Ya esta dado de alta ese producto en el salon.", MsgBoxStyle.Critical, "Aviso")
                 End If
@@ -159,7 +159,7 @@ Partial Public Class frmPreciosTipoVenta
 
     Private Sub cmd_Ayuda_Click(sender As Object, e As EventArgs) Handles cmd_Ayuda.Click
         If System.IO.File.Exists(Application.StartupPath + "\imagenes\" + LCase(Replace(lblTitulo.Text, "Ã±", "ñ")) + ".jpg") Then
-            Dim p1 As System.Diagnostics.Process = System.Diagnostics.Process.Start(Application.StartupPath + "\imagenes\" + LCase(Replace(lblTitulo.Text, "Ã±", "ñ")) + ".jpg")
+            System.Diagnostics.Process.Start(Application.StartupPath + "\imagenes\" + LCase(Replace(lblTitulo.Text, "Ã±", "ñ")) + ".jpg")
 
         End If
 
@@ -182,7 +182,7 @@ Partial Public Class frmPreciosTipoVenta
             frGuardar.Visible = False
             cmdSalirAlta.Visible = True
         Else
-            Dim it = MsgBox("Registro no valido", MsgBoxStyle.OkOnly)
+            MsgBox("Registro no valido", MsgBoxStyle.OkOnly)
         End If
     End Sub
 

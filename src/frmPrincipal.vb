@@ -91,7 +91,7 @@ Partial Public Class frmPrincipal
         Sql_ComprobarProducto = "SELECT * FROM " & Tabla_LP & " WHERE Codigo_producto=" & codigo & " AND Codigo_lista = " & lb_codigolista.Text & ""
         Reader = ConsultaBD_DataTableReader(Sql_ComprobarProducto)
         If Reader.Read = True Then
-            MsgBox("El producto ya se ha incluido en la lista", , )
+            MsgBox("El producto ya se ha incluido en la lista")
         Else
             Registro = "Codigo_producto='" & codigo & "',"
             ' Quotes in the price text are doubled because the value is built into SQL text.
@@ -153,7 +153,7 @@ Partial Public Class frmPrincipal
             txt_precioactual.Text = ""
             txt_nuevoprecio.Text = ""
         Else
-            MsgBox("El producto no tiene precio al ser gratis", , )
+            MsgBox("El producto no tiene precio al ser gratis")
         End If
 
     End Sub
@@ -173,7 +173,7 @@ Partial Public Class frmPrincipal
         If MsgBox("¿Desea eliminar el producto " & descripcion & " de la lista?", MsgBoxStyle.YesNo, ) <> MsgBoxResult.Yes Then
             Exit Sub
         End If
-        GrabacionBD("DELETE FROM " & Tabla_lpTemp & " WHERE Codigo_producto=" & CInt(borrado) & " AND Codigo_lista=" & LB_Lista & "")
+        GrabacionBD("DELETE FROM " & Tabla_lpTemp & " WHERE Codigo_producto=" & borrado & " AND Codigo_lista=" & LB_Lista & "")
         ' cargardatoslista only appends rows, so the grid must be cleared first or every product
         ' would show twice.
         grid_productosincluidos.Rows.Clear()
@@ -216,7 +216,6 @@ Partial Public Class frmPrincipal
     Private Sub Bt_aceptar_Click(sender As Object, e As EventArgs) Handles bt_aceptar.Click
         Dim codigolista As String
         Dim Registro As String = ""
-        Dim ActualizacionBD As Integer
         Dim Reader As DataTableReader
 
         ' A list needs a name and then a terminal above zero before anything is saved.
@@ -237,8 +236,8 @@ Partial Public Class frmPrincipal
                     Registro = Registro & "Hora_desde='" & DateTimePicker_horadesde.Text & "',"
                     Registro = Registro & "Hora_hasta='" & DateTimePicker_horahasta.Text & "',"
                     Registro = Registro & "Terminal='" & Terminal & "',"
-                    ActualizacionBD = Update_BD_Local(Tabla_lista, Registro, "", False, "Codigo_lista=" & codigolista & NuloTxt, False, "", "", "", -1)
-                    ActualizacionBD = Update_BD_Local(Tabla_LP, "codigo_lista='" & codigolista & "',", "", False, "Codigo_lista IS NULL", False, "", "", "", -1)
+                    Update_BD_Local(Tabla_lista, Registro, "", False, "Codigo_lista=" & codigolista & NuloTxt, False, "", "", "", -1)
+                    Update_BD_Local(Tabla_LP, "codigo_lista='" & codigolista & "',", "", False, "Codigo_lista IS NULL", False, "", "", "", -1)
                     bt_aceptar.Visible = False
                     bt_cancelar.Visible = False
                     cmdnuevo.Visible = True
@@ -266,7 +265,7 @@ Partial Public Class frmPrincipal
                     Registro = Registro & "Hora_hasta='" & DateTimePicker_horahasta.Text & "',"
                     Registro = Registro & "Terminal='" & Terminal & "',"
                     Insert_BD_Local(Tabla_lista, Registro, "", False, "")
-                    ActualizacionBD = Update_BD_Local(Tabla_LP, "codigo_lista='" & NuevoCodigo & "',", "", False, "Codigo_lista IS NULL", False, "", "", "", -1)
+                    Update_BD_Local(Tabla_LP, "codigo_lista='" & NuevoCodigo & "',", "", False, "Codigo_lista IS NULL", False, "", "", "", -1)
                     Panel_productosincluidos.Visible = True
                     grid_productosincluidos.Enabled = True
                     bt_anadirproductos.Visible = True
@@ -295,10 +294,8 @@ Partial Public Class frmPrincipal
                 MsgBox("Debe indicar el nº de terminal.", MsgBoxStyle.Information, "Lista de precios por terminal.")
             End If
         Else
-            Dim hFoco As Boolean
-            Dim RetVal As MsgBoxResult
-            RetVal = MsgBox("Debe indicar el nombre de la lista.", MsgBoxStyle.Information, "Lista de precios por terminal.")
-            hFoco = Txt_nombrelista.Focus
+            MsgBox("Debe indicar el nombre de la lista.", MsgBoxStyle.Information, "Lista de precios por terminal.")
+            Txt_nombrelista.Focus()
         End If
 
     End Sub

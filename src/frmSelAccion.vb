@@ -175,7 +175,7 @@ Public Class frmSelAccion
 
 
             Catch ex As Exception
-                Dim r As DialogResult = MessageBox.Show("Error opening Connection to fichero BD: " + ex.Message)
+                MessageBox.Show("Error opening Connection to fichero BD: " + ex.Message)
             End Try
         End If
 
@@ -247,16 +247,16 @@ Public Class frmSelAccion
 
     Private Sub cmdSelLista_Click(sender As Object, e As EventArgs) Handles cmdSelLista.Click, lblSelLista.Click
         Dim sellista As frmActivarPrecios = frmActivarPrecios.Instance(con, _disco, _proc, _idiomaTrad)
-        Dim resul As DialogResult = sellista.ShowDialog()
+        sellista.ShowDialog()
     End Sub
 
     Private Sub cmdPreciosSalon_Click(sender As Object, e As EventArgs) Handles cmdPreciosSalon.Click, lblPrecioSalon.Click
         Dim preciosalon As frmPrecioSalones = frmPrecioSalones.Instance(con, _disco, _proc, _idiomaTrad)
-        Dim resul As DialogResult = preciosalon.ShowDialog()
+        preciosalon.ShowDialog()
     End Sub
     Private Sub cmdTipoventa_Click(sender As Object, e As EventArgs) Handles cmdTipoventa.Click, lblTipoVenta.Click
         Dim tventa As frmPreciosTipoVenta = frmPreciosTipoVenta.Instance(con, _disco, _proc, _idiomaTrad)
-        Dim resul As DialogResult = tventa.ShowDialog()
+        tventa.ShowDialog()
     End Sub
 
 #End Region
