@@ -364,7 +364,7 @@ Public Class frmActivarPrecios
                 If fechavalida(grid_lista_precios.Rows(contador).Cells.Item(My.Resources.Codigo_precio).Value) Then
                     If horavalida(grid_lista_precios.Rows(contador).Cells.Item(My.Resources.Codigo_precio).Value) Then
                         AddtoRegistroAlbaran(grid_lista_precios.Rows(contador).Cells.Item(My.Resources.Codigo_precio).Value)
-                        MsgBox(My.Resources.PRECIO_ACTIVO, 0)
+                        MsgBox(My.Resources.PRECIO_ACTIVO, MsgBoxStyle.OkOnly)
                         ' The form closes and the instance is cleared, so the next Instance call
                         ' builds a new form that shows the new state.
                         Me.Close()

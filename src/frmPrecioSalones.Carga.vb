@@ -19,9 +19,9 @@ Partial Public Class frmPrecioSalones
 
         If controlTeclado.Tag.Length > 1 Or controlTeclado.Tag = "B" Or controlTeclado.Tag = "S" Then
             If controlTeclado.Tag = "B" Then
-                codigo_tecla = 8
+                codigo_tecla = Keys.Back
             ElseIf controlTeclado.Tag = "S" Then
-                codigo_tecla = 32
+                codigo_tecla = Keys.Space
             End If
         Else
             Dim letra_pulsada As Char = controlTeclado.Tag
@@ -38,9 +38,9 @@ Partial Public Class frmPrecioSalones
         ' on-screen keyboard.
         On Error Resume Next
         If ct_foco.ReadOnly = False Then
-            If codigo_tecla = 8 And Len(ct_foco.Text) > 0 Then
+            If codigo_tecla = Keys.Back And Len(ct_foco.Text) > 0 Then
                 ct_foco.Text = ct_foco.Text.Substring(0, Len(ct_foco.Text) - 1)
-            ElseIf codigo_tecla <> 8 And codigo_tecla <> 13 Then
+            ElseIf codigo_tecla <> Keys.Back And codigo_tecla <> Keys.Enter Then
                 ct_foco.Text = ct_foco.Text & Chr(codigo_tecla)
             End If
         End If
@@ -48,12 +48,12 @@ Partial Public Class frmPrecioSalones
     End Sub
     Private Sub TecladoLetras1_KeyDown(sender As Object, e As KeyEventArgs)
         ' Keys are suppressed by default and released only when not handled here. This lets F10
-        ' and F11 (Keys values 121 and 122) move focus without reaching the focused control.
+        ' and F11 move focus without reaching the focused control.
         e.SuppressKeyPress = True
         Select Case e.KeyValue
-            Case 121
+            Case Keys.F10
                 ct_buscar_n.Focus()
-            Case 122
+            Case Keys.F11
                 ct_buscar_c.Focus()
             Case Else
                 e.SuppressKeyPress = False

@@ -166,10 +166,10 @@ Partial Public Class frmPrincipal
             ' read below as the single character to type.
             If objBtn.Tag.Length > 1 Then
                 If objBtn.Tag = False Then
-                    codigoTecla = 8 'backspace'
+                    codigoTecla = Keys.Back
                 Else
                     If objBtn.Tag = True Then
-                        codigoTecla = 32
+                        codigoTecla = Keys.Space
                     End If
                 End If
             Else
@@ -188,12 +188,12 @@ Partial Public Class frmPrincipal
             ' Read-only boxes keep their text, but their caret and full-selection clearing above
             ' still apply.
             If Not elemento.ReadOnly Then
-                ' Backspace on an empty box does nothing, and code 13 is never written into the
+                ' Backspace on an empty box does nothing, and Enter is never written into the
                 ' text.
-                If codigoTecla = 8 And (Len(elemento.Text) > 0) Then
+                If codigoTecla = Keys.Back And (Len(elemento.Text) > 0) Then
                     elemento.Text = elemento.Text.Substring(0, Len(elemento.Text) - 1)
                 Else
-                    If codigoTecla <> 8 And codigoTecla <> 13 Then
+                    If codigoTecla <> Keys.Back And codigoTecla <> Keys.Enter Then
                         elemento.Text = elemento.Text + Chr(codigoTecla)
                     End If
                 End If

@@ -86,7 +86,7 @@ Namespace Global.UtilidadesNet
         Public Function textoNumerico(tecla As Char, caja As Object, decimales As Integer) As Char
             Dim texto As String = CType(caja, TextBox).Text, inicio = CType(caja, TextBox).SelectionStart
             Dim separador = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator(0)
-            If tecla = ChrW(8) Then Return tecla
+            If tecla = ControlChars.Back Then Return tecla
             Dim pos = texto.IndexOf(separador)
             Dim trasDigito = inicio > 0 AndAlso Char.IsDigit(texto(inicio - 1))
             If tecla = "."c OrElse tecla = ","c Then Return If(pos < 0 AndAlso decimales > 0 AndAlso trasDigito, separador, ChrW(0))
@@ -96,7 +96,7 @@ Namespace Global.UtilidadesNet
         End Function
 
         Public Function textoSoloNumeros(tecla As Char) As Char
-            Return If(Char.IsDigit(tecla) OrElse tecla = ChrW(8), tecla, ChrW(0))
+            Return If(Char.IsDigit(tecla) OrElse tecla = ControlChars.Back, tecla, ChrW(0))
         End Function
     End Class
 
