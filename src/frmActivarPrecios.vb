@@ -16,8 +16,8 @@ Public Class frmActivarPrecios
     Dim ancho As Double
     Dim alto As Double
     Dim idiomaTrad As String
-    Dim idioma As String
-    Dim color_fondo As Color
+    Dim nombreBD As String
+    Dim color_letra As Color
     Dim color_opcion As Color
     Public color_linea As Color
     Dim tituloAplicacion As String = My.Resources.Menu_principal_MSG01 'Activar tarifas
@@ -45,7 +45,7 @@ Public Class frmActivarPrecios
         'Abrimos la conexión con la BD de Informes
         AbroConexionInformes()
         'Obtenemos el nombre de la base de datos para saber si es prefacturación o facturación
-        Me.idioma = obtenerNombreBD()
+        Me.nombreBD = obtenerNombreBD()
         lanzarPrincipal()
         ' The connection string is lowercased before the check, so a match does not depend on
         ' letter case. When it matches, esDaiquiri is set and the title text is replaced.
@@ -71,7 +71,7 @@ Public Class frmActivarPrecios
         'Abrimos la conexión con la BD de Informes
         AbroConexionInformes()
         'Obtenemos el nombre de la base de datos para saber si es prefacturación o facturación
-        Me.idioma = obtenerNombreBD()
+        Me.nombreBD = obtenerNombreBD()
         Me.idiomaTrad = My.Resources.CADENA_VACIA
 
         ' OBTENER IDIOMA DE TRADUCCION
@@ -132,7 +132,7 @@ Public Class frmActivarPrecios
         Me.ancho = Me.Width
         Me.alto = Me.Height
         Call TraducirMsgBox() 'Llamamos a la función que traduce los msgbox
-        Me.color_fondo = Me.obj_colorear.Obtenercolorletra
+        Me.color_letra = Me.obj_colorear.Obtenercolorletra
         Me.color_linea = Me.obj_colorear.ObtenerColor_Barras
     End Sub
 
@@ -204,7 +204,7 @@ Public Class frmActivarPrecios
     Public Function obtenerNombreBD() As String
         Dim resultado As String = ""
         ' Takes the data source file name up to the first CADENA_PUNTO and returns it in upper
-        ' case. The constructors store the result in idioma.
+        ' case. The constructors store the result in nombreBD.
         resultado = Split(System.IO.Path.GetFileName(Me.conexionLocal.DataSource), My.Resources.CADENA_PUNTO)(0)  'Obtenemos el nombre del archivo BD
         Return UCase(resultado)
 
@@ -363,7 +363,7 @@ Public Class frmActivarPrecios
                 ' lblFueraRango is shown and nothing is written.
                 If fechavalida(grid_lista_precios.Rows(contador).Cells.Item(My.Resources.Codigo_precio).Value) Then
                     If horavalida(grid_lista_precios.Rows(contador).Cells.Item(My.Resources.Codigo_precio).Value) Then
-                        AddtoRegistroAlbaran(grid_lista_precios.Rows(contador).Cells.Item(My.Resources.Codigo_precio).Value)
+                        ActivarPrecio(grid_lista_precios.Rows(contador).Cells.Item(My.Resources.Codigo_precio).Value)
                         MsgBox(My.Resources.PRECIO_ACTIVO, MsgBoxStyle.OkOnly)
                         ' The form closes and the instance is cleared, so the next Instance call
                         ' builds a new form that shows the new state.
@@ -416,7 +416,7 @@ Public Class frmActivarPrecios
     End Sub
 
 
-    Private Sub AddtoRegistroAlbaran(ByVal CodigoPrecio As Long)
+    Private Sub ActivarPrecio(ByVal CodigoPrecio As Long)
         ' The insert text is built from the price code. The grid is reloaded before the caller
         ' closes the form.
         cn.Update_BD_Local(My.Resources.PrecioActivado, My.Resources.insert & CStr(CodigoPrecio) & My.Resources.ParentesisFinCampos, "", False, "", False, "", "", "", -1)

@@ -46,7 +46,7 @@ Partial Public Class frmPrecioSalones
         End If
         On Error GoTo 0
     End Sub
-    Private Sub TecladoLetras1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmPrecioSalones_KeyDown(sender As Object, e As KeyEventArgs)
         ' Keys are suppressed by default and released only when not handled here. This lets F10
         ' and F11 move focus without reaching the focused control.
         e.SuppressKeyPress = True
@@ -64,7 +64,7 @@ Partial Public Class frmPrecioSalones
         ' The form must see keys before the focused control, or the F10 and F11 shortcuts would
         ' only work with the form itself focused.
         Me.KeyPreview = True
-        AddHandler Me.KeyDown, AddressOf TecladoLetras1_KeyDown
+        AddHandler Me.KeyDown, AddressOf frmPrecioSalones_KeyDown
         PantallaInicial()
         fr_SeparacionH2.BackColor = clsColor.ObtenerColor_Barras
 
@@ -212,7 +212,7 @@ Partial Public Class frmPrecioSalones
         If Not contenedor Is Nothing Then
 
             Dim salon_pulsado As Salon = Objp_salon.Valor
-            codSalonPromoTipo2 = CInt(salon_pulsado.codigo)
+            codSalonSeleccionado = CInt(salon_pulsado.codigo)
 
             lblSalon.Text = salon_pulsado.nombre
 

@@ -14,17 +14,17 @@ Partial Public Class frmPrecioSalones
     Dim anchoorigen As Double
     Dim altoorigen As Double
     Dim txidioma As String
-    Dim BaseDatos As String
-    Dim BaseSalida As String
+    Dim proyectoAbierto As String
+    Dim nombreBD As String
     Dim oIdiomas As UtilidadesNet.IdiomasNet
     Dim colorFuente As Color
     Shared instancia As frmPrecioSalones
-    Dim conex As UtilidadesNet.ComprobacionesNet
+    Dim comprobaciones As UtilidadesNet.ComprobacionesNet
     Dim abierto As Boolean = False
     Dim origenDatos As BindingSource = New BindingSource()
 
     Public Sub New(ByVal conexion As OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String)
-        conex = New ComprobacionesNet()
+        comprobaciones = New ComprobacionesNet()
         conexionMDB = conexion
         cnn = New ConexionNet(conexionMDB)
         Me.disco = disco
@@ -36,18 +36,18 @@ Partial Public Class frmPrecioSalones
 
         ' The path is a plain concatenation with no separator inserted, so the value of disco
         ' decides where the folder boundary falls.
-        Me.BaseDatos = Me.disco & Me.procesador
+        Me.proyectoAbierto = Me.disco & Me.procesador
         AbroConexionInformes()
 
         ' Must run after conexionMDB is assigned, because the name is taken from that connection's
         ' DataSource.
-        Me.BaseSalida = obtenerNombreBD()
+        Me.nombreBD = obtenerNombreBD()
 
         lanzarPrincipal()
 
     End Sub
     Public Sub New()
-        conex = New ComprobacionesNet()
+        comprobaciones = New ComprobacionesNet()
         ' Must run first: the resize and colour helpers below take disco and procesador as
         ' arguments.
         ObtenerDisco_Procesador(Me.disco, Me.procesador)
@@ -55,10 +55,10 @@ Partial Public Class frmPrecioSalones
         Me.conexionMDB = cnn._conexion
         Me.clsRed = New RedimensionarNet(Me.conexionMDB, Me.disco, Me.procesador)
         Me.clsColor = New ColorearNet(Me.conexionMDB, Me.disco, Me.procesador, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "." & Me.GetType.ToString)
-        Me.BaseDatos = Me.disco & Me.procesador
+        Me.proyectoAbierto = Me.disco & Me.procesador
 
         AbroConexionInformes()
-        Me.BaseSalida = obtenerNombreBD()
+        Me.nombreBD = obtenerNombreBD()
         Me.txidioma = "0"
 
         Dim rs As DataTableReader

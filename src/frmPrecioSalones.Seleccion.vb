@@ -19,7 +19,7 @@ Partial Public Class frmPrecioSalones
     ''' Must be above 0 before products can be added. It is also compared with each selected row's
     ''' salon code.
     ''' </summary>
-    Dim codSalonPromoTipo2 As Integer
+    Dim codSalonSeleccionado As Integer
     Dim bsProductos As BindingSource
 
 #Region "Funciones buscador"
@@ -112,7 +112,7 @@ Partial Public Class frmPrecioSalones
     ''' </summary>
     Private Sub gridProductos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridProductos.CellClick
         If e.RowIndex > -1 Then
-            If codSalonPromoTipo2 > 0 Then
+            If codSalonSeleccionado > 0 Then
                 If Not EstaEnPedidoSalon(e.RowIndex) Then
                     AgregarPedidoEnSalon(e.RowIndex)
                     frPrecioNuevo.Visible = True
@@ -150,7 +150,7 @@ Partial Public Class frmPrecioSalones
 
             ' A product counts as a duplicate only when both the product code and the salon match.
             ' The same product may therefore appear once per salon.
-            If (gridProductos.Rows(filaProductos).Cells(CADENA_CODIGO_PRODUCTO).Value = gridSeleccionados.Rows(i).Cells(CADENA_COD_PRODUCTO).Value And Me.codSalonPromoTipo2 = gridSeleccionados.Rows(i).Cells(CADENA_CODIGO_SALON).Value) Then
+            If (gridProductos.Rows(filaProductos).Cells(CADENA_CODIGO_PRODUCTO).Value = gridSeleccionados.Rows(i).Cells(CADENA_COD_PRODUCTO).Value And Me.codSalonSeleccionado = gridSeleccionados.Rows(i).Cells(CADENA_CODIGO_SALON).Value) Then
                 esta = True
             Else
                 i = i + 1
@@ -180,7 +180,7 @@ Partial Public Class frmPrecioSalones
             gridSeleccionados.Rows(gridSeleccionados.RowCount - 1).Cells(CADENA_PRECIO).Value = CADENA_ERROR
         End If
 
-        gridSeleccionados.Rows(gridSeleccionados.RowCount - 1).Cells(CADENA_CODIGO_SALON).Value = codSalonPromoTipo2
+        gridSeleccionados.Rows(gridSeleccionados.RowCount - 1).Cells(CADENA_CODIGO_SALON).Value = codSalonSeleccionado
         gridSeleccionados.Rows(gridSeleccionados.RowCount - 1).Cells(CADENA_SALON).Value = lblSalon.Text
 
         gridProductos.Rows(filaProductos).DefaultCellStyle.BackColor = clsColor.ObtenerColor_Resalto
@@ -323,7 +323,7 @@ Partial Public Class frmPrecioSalones
     End Sub
 
     Private Sub txtDescuento_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDescuento.KeyPress
-        e.KeyChar = conex.textoNumerico(e.KeyChar, sender, 2)
+        e.KeyChar = comprobaciones.textoNumerico(e.KeyChar, sender, 2)
     End Sub
 
     ''' <summary>

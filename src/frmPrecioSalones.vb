@@ -102,8 +102,6 @@ Partial Public Class frmPrecioSalones
     Friend WithEvents frPrecioNuevo As Panel
     Friend WithEvents lblFamilia As Label
 
-    Dim comprobaciones As ComprobacionesNet
-
     ''' <summary>
     ''' At class level, Dim means Private, the same as the Private fields above.
     ''' </summary>

@@ -220,7 +220,7 @@ Partial Public Class frmPreciosTipoVenta
             Dim objeto As New FamiliaObj(dt("codigo").ToString(), dt("nombre").ToString(), dt("bmp").ToString(), dt("teclado").ToString())
             objpanel_Prov = BotonPanel(objeto, colorBoton, dt("nombre"), dt("bmp").ToString())
             objpanel_Prov.Valor = objeto
-            AddHandler objpanel_Prov.ClickBoton, AddressOf objTeclado_ClickAceptar
+            AddHandler objpanel_Prov.ClickBoton, AddressOf objpanel_Familia_ClickBoton
 
             lista.Add(objpanel_Prov)
             contador += 1

@@ -42,7 +42,7 @@ Partial Public Class frmPreciosTipoVenta
     Private Anchura As Double
     Private Altura As Double
     Private c_idioma As String
-    Private NombreFormulario As String
+    Private proyectoAbierto As String
     Private _bd As String
     Dim Traducir As IdiomasNet
     Private color_objetivo As System.Drawing.Color
@@ -84,7 +84,7 @@ Partial Public Class frmPreciosTipoVenta
 
         Me.nrm = New RedimensionarNet(Me.conexion, Me.c_disco, Me.proceso)
         Me.c_idioma = idiomaTrad
-        Me.NombreFormulario = Me.c_disco & Me.proceso
+        Me.proyectoAbierto = Me.c_disco & Me.proceso
         AbroConexionInformes()
         ' This needs Me.conexion set first, since the name comes from its DataSource.
         _bd = obtenerNombreBD()
@@ -101,7 +101,7 @@ Partial Public Class frmPreciosTipoVenta
         ' clr receive them here.
         Me.nrm = New RedimensionarNet(Me.conexion, Me.c_disco, Me.proceso)
         Me.clr = New ColorearNet(Me.conexion, Me.c_disco, Me.proceso, System.Reflection.Assembly.GetExecutingAssembly.GetName().Name + "." + Me.GetType().ToString())
-        Me.NombreFormulario = Me.c_disco & Me.proceso
+        Me.proyectoAbierto = Me.c_disco & Me.proceso
         AbroConexionInformes()
         _bd = obtenerNombreBD()
         ' "es" stays when the user row is missing or ICONO is null.

@@ -5,7 +5,7 @@ Imports Lista_Precios.frmPrecioSalones
 Partial Public Class frmPreciosTipoVenta
     Inherits System.Windows.Forms.Form
 
-    Private Sub objTeclado_ClickAceptar(objetoP As Object, objetoT As Object)
+    Private Sub objpanel_Familia_ClickBoton(objetoP As Object, objetoT As Object)
         Dim objeto As ObjetoPanel = objetoT
         Dim cod As String
         If objeto.Valor Is Nothing Then
@@ -107,13 +107,13 @@ Partial Public Class frmPreciosTipoVenta
         Return estado
     End Function
 
-    Private Function estaEnGrid(codigoAgregar As Integer) As Boolean
+    Private Function estaEnGrid(filaProductos As Integer) As Boolean
         Dim estado As Boolean = False
 
 
         Dim i As Integer = 0
         While Not estado And i < Me.gridSeleccionados.Rows.Count
-            If Me.gridProductos.Rows(codigoAgregar).Cells("codigo").Value = Me.gridSeleccionados.Rows(i).Cells("codigo").Value And salon_actual = Me.gridSeleccionados.Rows(i).Cells("salon").Value Then
+            If Me.gridProductos.Rows(filaProductos).Cells("codigo").Value = Me.gridSeleccionados.Rows(i).Cells("codigo").Value And salon_actual = Me.gridSeleccionados.Rows(i).Cells("salon").Value Then
                 estado = True
             Else
                 i = i + 1
@@ -123,10 +123,10 @@ Partial Public Class frmPreciosTipoVenta
         Return estado
     End Function
 
-    Private Sub agregarProductoASeleccionados(codigoAgregar As Integer)
+    Private Sub agregarProductoASeleccionados(filaProductos As Integer)
         Dim fila = Me.gridSeleccionados.Rows.Add()
         For i = 0 To Me.gridProductos.ColumnCount - 1
-            Me.gridSeleccionados.Rows(Me.gridSeleccionados.RowCount - 1).Cells(i).Value = Me.gridProductos.Rows(codigoAgregar).Cells(i).Value
+            Me.gridSeleccionados.Rows(Me.gridSeleccionados.RowCount - 1).Cells(i).Value = Me.gridProductos.Rows(filaProductos).Cells(i).Value
 
         Next
 
@@ -137,23 +137,23 @@ Partial Public Class frmPreciosTipoVenta
         End If
         Me.gridSeleccionados.Rows(Me.gridSeleccionados.RowCount - 1).Cells("salon").Value = salon_actual
         Me.gridSeleccionados.Rows(Me.gridSeleccionados.RowCount - 1).Cells("Nomsalon").Value = lblSalon.Text
-        Me.gridProductos.Rows(codigoAgregar).DefaultCellStyle.BackColor = clr.ObtenerColor_Resalto()
+        Me.gridProductos.Rows(filaProductos).DefaultCellStyle.BackColor = clr.ObtenerColor_Resalto()
 
 
     End Sub
 
     Public Function ObtenerNomSalonPedido(codigo As Long) As String
 
-        Dim a1 As String = "General"
+        Dim nombre As String = "General"
         If codigo > 0 Then
             Dim SSQL = "select nombre from mitetro.salon where codigo=" + CStr(codigo)
             Dim dr As DataTableReader = C_FuncionesGenerales.ConsultaBD_DataTableReader(SSQL)
             If dr.Read Then
-                a1 = IIf(IsDBNull(dr("nombre")), "General", dr("nombre"))
+                nombre = IIf(IsDBNull(dr("nombre")), "General", dr("nombre"))
             End If
             dr.Close()
         End If
-        Return a1
+        Return nombre
 
     End Function
 
@@ -176,8 +176,8 @@ Partial Public Class frmPreciosTipoVenta
     End Sub
 
     Private Sub cmdAceptarDescuento_Click(sender As Object, e As EventArgs) Handles cmdAceptarDescuento.Click
-        Dim R As Boolean = True
-        If R = True Then
+        Dim sigue As Boolean = True
+        If sigue = True Then
             GuardarPromo()
             frGuardar.Visible = False
             cmdSalirAlta.Visible = True

@@ -10,11 +10,11 @@ Partial Public Class frmPrincipal
     Dim contadoranadirproductos As Integer
     Dim iluminar As Boolean
 
-    Private gc As ComprobacionesNet
+    Private comprobaciones As ComprobacionesNet
     Dim elemento As TextBox
     Dim longi As Integer
     Dim conexion As OleDbConnection
-    Dim myConn2 As OleDbConnection
+    Dim conexionInformes As OleDbConnection
     Dim redimen As RedimensionarNet
     Dim colorear As ColorearNet
     Dim ancho_form As Double
@@ -153,7 +153,7 @@ Partial Public Class frmPrincipal
         ' No key has a target until a text box has had focus and set elemento, so earlier presses
         ' are ignored.
         If Not (elemento Is Nothing) Then
-            ' After Txt_articulo_GotFocus selects all the text, the first key replaces the
+            ' After Txt_nombrelista_GotFocus selects all the text, the first key replaces the
             ' contents instead of appending to them.
             If elemento.SelectionLength = elemento.Text.Length Then elemento.Text = ""
             ' The caret goes to the end because keys only ever append a character or remove the
@@ -175,10 +175,10 @@ Partial Public Class frmPrincipal
             Else
                 Dim c As Char = CChar(objBtn.Tag)
                 Select Case elemento.Name
-                    ' Only the barcode box passes the key through gc.textoNumerico with longi;
+                    ' Only the barcode box passes the key through comprobaciones.textoNumerico with longi;
                     ' every other box takes the tag character unchanged.
                     Case "Txt_codigobarras"
-                        c = gc.textoNumerico(CChar(objBtn.Tag), elemento, longi)
+                        c = comprobaciones.textoNumerico(CChar(objBtn.Tag), elemento, longi)
                     Case Else
                 End Select
                 codigoTecla = Asc(c)
@@ -203,7 +203,7 @@ Partial Public Class frmPrincipal
             On Error GoTo 0
         End If
     End Sub
-    Private Sub Txt_articulo_GotFocus(sender As Object, e As EventArgs) Handles Txt_nombrelista.GotFocus, DateTimePicker_horadesde.GotFocus, DateTimePicker_horahasta.GotFocus, txtTerminal.GotFocus, txt_nuevoprecio.GotFocus
+    Private Sub Txt_nombrelista_GotFocus(sender As Object, e As EventArgs) Handles Txt_nombrelista.GotFocus, DateTimePicker_horadesde.GotFocus, DateTimePicker_horahasta.GotFocus, txtTerminal.GotFocus, txt_nuevoprecio.GotFocus
 
 
         elemento = sender
@@ -212,7 +212,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub Txt_articulo_LostFocus(sender As Object, e As EventArgs) Handles Txt_nombrelista.LostFocus, DateTimePicker_horadesde.LostFocus, DateTimePicker_horahasta.LostFocus, txtTerminal.LostFocus, txt_nuevoprecio.LostFocus
+    Private Sub Txt_nombrelista_LostFocus(sender As Object, e As EventArgs) Handles Txt_nombrelista.LostFocus, DateTimePicker_horadesde.LostFocus, DateTimePicker_horahasta.LostFocus, txtTerminal.LostFocus, txt_nuevoprecio.LostFocus
 
         sender.backcolor = colorear.ObtenercolorTextBox
 
@@ -239,7 +239,7 @@ Partial Public Class frmPrincipal
         colorear.ColorearFormulario(Me)
 
         ' The form is scaled from its designer size to the stored dimensions. The size it ends at
-        ' becomes the baseline that Button13_Click returns to.
+        ' becomes the baseline that RecuperarTamaño returns to.
         redimen.ObtenerDimensiones(ancho_form, alto_form)
         redimen.CambiarTamaño(Me, Me.Width, Me.Height, ancho_form, alto_form, True)
 
@@ -272,11 +272,11 @@ Partial Public Class frmPrincipal
     End Sub
     Public Sub AbroConexionInformes()
         Dim strcnx As String
-        ' This only builds myConn2; it does not open it.
+        ' This only builds conexionInformes; it does not open it.
         strcnx = "Provider=" + "Microsoft.Jet.OLEDB.4.0" + ";" + "Data Source" + "=" + System.Windows.Forms.Application.StartupPath + "\GstCms.mdb;"
-        myConn2 = New OleDbConnection(strcnx)
+        conexionInformes = New OleDbConnection(strcnx)
     End Sub
-    Private Sub mnu_migracion_Click_1()
+    Private Sub AbrirBaseDatos()
         Dim openFileDialog1 As New OpenFileDialog()
 
         openFileDialog1.Title = g_clsNameForm.ObtenerNameForm(222)
@@ -358,7 +358,7 @@ Partial Public Class frmPrincipal
     ''' This puts the form back to the size last stored, scaling its controls from the current size
     ''' to that one, and then stores the result again.
     ''' </summary>
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub RecuperarTamaño(sender As Object, e As EventArgs)
         Dim ancho_actual As Double = Me.Width
         Dim alto_actual As Double = Me.Height
         Me.Width = ancho_form

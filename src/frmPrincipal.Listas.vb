@@ -29,7 +29,7 @@ Partial Public Class frmPrincipal
     Public Sub New(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String)
         Me.conexion = conexion
         Cone1 = New ConexionNet(conexion)
-        gc = New ComprobacionesNet
+        comprobaciones = New ComprobacionesNet
         colorear = New ColorearNet(conexion, disco, proc, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "." & Me.GetType.ToString)
         redimen = New RedimensionarNet(conexion, disco, proc)
         disco_traduc = idiomaTrad

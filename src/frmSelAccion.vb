@@ -146,7 +146,7 @@ Public Class frmSelAccion
 
     End Sub
 
-    Private Sub cambiar_ac3()
+    Private Sub AbrirBaseDatos()
 
         Dim openFileDg As New OpenFileDialog
         openFileDg.Title = "Base de datos"
@@ -158,10 +158,10 @@ Public Class frmSelAccion
         If openFileDg.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Try
 
-                Dim Connection_String_test As String = openFileDg.FileName
-                If Connection_String_test.Length > 0 Then
+                Dim fichero As String = openFileDg.FileName
+                If fichero.Length > 0 Then
 
-                    Dim sConnectionStringjet As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Connection_String_test
+                    Dim sConnectionStringjet As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + fichero
                     con = New OleDbConnection(sConnectionStringjet)
 
                     Try
