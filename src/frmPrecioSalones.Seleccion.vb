@@ -3,13 +3,6 @@ Imports UtilidadesNet
 Partial Public Class frmPrecioSalones
     Inherits System.Windows.Forms.Form
 
-    Dim colorNet As ColorearNet
-    ''' <summary>
-    ''' Shared reference to the form, reset to Nothing in FormClosing.
-    ''' </summary>
-    Shared auxform As frmPrecioSalones
-    Dim compNet As ComprobacionesNet
-
     ''' <summary>
     ''' Holds the last of the three text boxes to receive focus.
     ''' </summary>
@@ -20,7 +13,6 @@ Partial Public Class frmPrecioSalones
     ''' salon code.
     ''' </summary>
     Dim codSalonSeleccionado As Integer
-    Dim bsProductos As BindingSource
 
 #Region "Funciones buscador"
     Private Sub botonFamilia_EventoClick(sender As Object, cv As Object)

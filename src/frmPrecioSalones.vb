@@ -5,14 +5,7 @@ Imports PanelTactil2017
 Partial Public Class frmPrecioSalones
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Two separate connections are kept. Commands on one do not take part in a transaction opened
-    ''' on the other.
-    ''' </summary>
     Private cnn As ConexionNet
-    Private cnn2 As OleDbConnection
-    Dim redimensionar As RedimensionarNet
-    Dim colorear As ColorearNet
     ''' <summary>
     ''' String fields start as Nothing, not as an empty string, until something assigns them.
     ''' </summary>
@@ -28,8 +21,6 @@ Partial Public Class frmPrecioSalones
     Private codFamilia As String 'codigo de la familia seleccionada
     Private codSalon As String 'codigo del salon seleccionado
     Private campoProducto As String 'Campo del producto
-    'Manejar fichero de idiomas
-    Dim idiomas As IdiomasNet
     Private colorAux1 As Color
     Private colorAux2 As Color
     'Colores que identifican los niveles de los controles:
@@ -45,11 +36,6 @@ Partial Public Class frmPrecioSalones
     Public color_nieto As Color
     Public color_linea As Color
 
-    ''' <summary>
-    ''' Because this field is Shared, there is one slot for the whole application, shared by every
-    ''' window of this class rather than held per window.
-    ''' </summary>
-    Shared instanciaDefecto As frmPrecioSalones
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents bt_6 As Button
@@ -103,17 +89,12 @@ Partial Public Class frmPrecioSalones
     Friend WithEvents lblFamilia As Label
 
     ''' <summary>
-    ''' At class level, Dim means Private, the same as the Private fields above.
-    ''' </summary>
-    Dim txtActivo As TextBox
-    ''' <summary>
     ''' Until assigned, indicador starts as False and indice as 0, so a 0 here can also mean "never
     ''' set".
     ''' </summary>
     Dim indicador As Boolean
     Dim indice As Integer
 
-    Dim conexion As ConexionNet
     ''' <summary>
     ''' These panel objects raise events only through these WithEvents fields. Replacing either
     ''' field rewires its handlers to the new object.

@@ -8,10 +8,7 @@ Partial Public Class frmPreciosTipoVenta
     ''' Dim at class level makes these fields private to the form. The Friend WithEvents controls
     ''' below can be reached from anywhere in the assembly.
     ''' </summary>
-    Dim con As OleDbConnection
     Dim conPoblaciones As OleDbConnection
-    Dim redi As UtilidadesNet.RedimensionarNet
-    Dim colorear As UtilidadesNet.ColorearNet
 
     ''' <summary>
     ''' Both are Nothing until assigned, not an empty string.
@@ -29,8 +26,6 @@ Partial Public Class frmPreciosTipoVenta
     Dim transicion_Empleados As String
     Dim transicion_pantallaPadre As String
 
-
-    Dim idiomas As UtilidadesNet.IdiomasNet
 
     Dim colorFamilia As Color
     Dim colorFamiliaSelect As Color
@@ -50,12 +45,6 @@ Partial Public Class frmPreciosTipoVenta
     Public color_nieto As Color
     Public color_linea As Color
 
-
-    ''' <summary>
-    ''' Being Shared, this holds one reference for the whole process, not one per form instance. It
-    ''' keeps the form it points at reachable until it is set to Nothing or to another form.
-    ''' </summary>
-    Private Shared frm As frmPreciosTipoVenta
 
     Private components As System.ComponentModel.IContainer
 
@@ -95,12 +84,6 @@ Partial Public Class frmPreciosTipoVenta
     ''' </summary>
     Friend WithEvents objPanel_salones As PanelTactil2017.ObjetoPanel
     Friend WithEvents objpanel_Prov As PanelTactil2017.ObjetoPanel
-
-    ''' <summary>
-    ''' This is Nothing until a BindingSource is created and assigned, so any binding through it
-    ''' must come after that.
-    ''' </summary>
-    Dim bsDatos As System.Windows.Forms.BindingSource
 
     ''' <summary>The Tag of the sale type button chosen; empty until one is chosen.</summary>
     Dim salon_actual As String = ""

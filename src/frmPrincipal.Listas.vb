@@ -8,7 +8,6 @@ Partial Public Class frmPrincipal
     Const NuloTxt As String = ""
     Const Tabla_lista As String = "listas"
     Const Tabla_LP As String = "lineas_lista"
-    Const Tabla_lpTemp As String = Tabla_LP
 
     ''' <summary>The user whose language frmPreciosTipoVenta reads.</summary>
     Public Shared CodUsuario As String = ""

@@ -173,7 +173,7 @@ Partial Public Class frmPrincipal
         If MsgBox("¿Desea eliminar el producto " & descripcion & " de la lista?", MsgBoxStyle.YesNo, ) <> MsgBoxResult.Yes Then
             Exit Sub
         End If
-        GrabacionBD("DELETE FROM " & Tabla_lpTemp & " WHERE Codigo_producto=" & borrado & " AND Codigo_lista=" & LB_Lista & "")
+        GrabacionBD("DELETE FROM " & Tabla_LP & " WHERE Codigo_producto=" & borrado & " AND Codigo_lista=" & LB_Lista & "")
         ' cargardatoslista only appends rows, so the grid must be cleared first or every product
         ' would show twice.
         grid_productosincluidos.Rows.Clear()
