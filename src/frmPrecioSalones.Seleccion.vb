@@ -127,7 +127,7 @@ Partial Public Class frmPrecioSalones
         Dim dr As DataTableReader
         dr = cnn.ConsultaBD_DataTableReader(consulta)
         If dr.Read Then
-            If dr(Me.CADENA_CONTADOR) > 0 Then
+            If dr(CADENA_CONTADOR) > 0 Then
                 lista = True
             End If
         End If
@@ -238,7 +238,7 @@ Partial Public Class frmPrecioSalones
 
 
         For Each fila As DataGridViewRow In gridSeleccionados.Rows
-            cnn.Delete_BD_Local(Me.TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & fila.Cells(CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & fila.Cells(CADENA_COD_DETALLE_PROMO).Value)
+            cnn.Delete_BD_Local(TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & fila.Cells(CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & fila.Cells(CADENA_COD_DETALLE_PROMO).Value)
             ' A new code is read for each row, after the previous insert. Successive rows
             ' therefore get increasing codes.
             Dim codPromocion As Long = obtenerCodigo()
@@ -249,7 +249,7 @@ Partial Public Class frmPrecioSalones
             ' The salon column is always written as 0 here, whatever the row's salon is.
             consulta = consulta & "promocion.salon  = 0"
 
-            cnn.Insert_BD_Local(Me.TABLA_PROMOCION, consulta, "", False, "")
+            cnn.Insert_BD_Local(TABLA_PROMOCION, consulta, "", False, "")
 
         Next
     End Sub
@@ -324,7 +324,7 @@ Partial Public Class frmPrecioSalones
     ''' </summary>
     Private Sub ELIMINAR_EnlaceProductos(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles gridSeleccionados.CellClick
         If e.RowIndex > -1 Then
-            cnn.Delete_BD_Local(Me.TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & gridSeleccionados.Rows(e.RowIndex).Cells(Me.CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & gridSeleccionados.Rows(e.RowIndex).Cells(Me.CADENA_COD_DETALLE_PROMO).Value)
+            cnn.Delete_BD_Local(TABLA_PROMOCION, "", False, "promocion.codigoProducto  = " & gridSeleccionados.Rows(e.RowIndex).Cells(CADENA_COD_PRODUCTO).Value & " And promocion.codDetallepromocion  = " & gridSeleccionados.Rows(e.RowIndex).Cells(CADENA_COD_DETALLE_PROMO).Value)
             gridSeleccionados.Rows.RemoveAt(e.RowIndex)
         End If
     End Sub
