@@ -379,7 +379,7 @@ Public Class frmActivarPrecios
         End If
     End Sub
     Public Function fechavalida(ByVal preciovalido As Integer) As Boolean
-        Dim consulta As String = "Select * from Precios where codigo=" & CStr(preciovalido)
+        Dim consulta As String = "Select * from Precios where codigo=" & preciovalido
         Dim data As DataTableReader = cn.ConsultaBD_DataTableReader(consulta)
         fechavalida = False
         If data.Read Then
@@ -394,7 +394,7 @@ Public Class frmActivarPrecios
     End Function
 
     Public Function horavalida(ByVal preciovalido As Integer) As Boolean
-        Dim consulta As String = "Select * from Precios where codigo=" & CStr(preciovalido)
+        Dim consulta As String = "Select * from Precios where codigo=" & preciovalido
         Dim data As DataTableReader = cn.ConsultaBD_DataTableReader(consulta)
         horavalida = False
         If data.Read Then
@@ -419,7 +419,7 @@ Public Class frmActivarPrecios
     Private Sub ActivarPrecio(ByVal CodigoPrecio As Long)
         ' The insert text is built from the price code. The grid is reloaded before the caller
         ' closes the form.
-        cn.Update_BD_Local(My.Resources.PrecioActivado, My.Resources.insert & CStr(CodigoPrecio) & My.Resources.ParentesisFinCampos, "", False, "", False, "", "", "", -1)
+        cn.Update_BD_Local(My.Resources.PrecioActivado, My.Resources.insert & CodigoPrecio & My.Resources.ParentesisFinCampos, "", False, "", False, "", "", "", -1)
         cargarListas()
 
     End Sub

@@ -59,7 +59,7 @@ Partial Public Class frmPrecioSalones
                 e.SuppressKeyPress = False
         End Select
     End Sub
-    Private Sub frmPrecios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPrecioSalones_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cnn = New UtilidadesNet.ConexionNet(conexionMDB)
         ' The form must see keys before the focused control, or the F10 and F11 shortcuts would
         ' only work with the form itself focused.

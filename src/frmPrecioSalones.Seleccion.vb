@@ -186,7 +186,7 @@ Partial Public Class frmPrecioSalones
         Dim nombre As String = CADENA_DESCONOCIDO
         If codigo > 0 Then
             Dim consulta As String
-            consulta = "SELECT salon.Nombre FROM salon WHERE salon.Codigo = " & CStr(codigo)
+            consulta = "SELECT salon.Nombre FROM salon WHERE salon.Codigo = " & codigo
             Dim dr = cnn.ConsultaBD_DataTableReader(consulta)
 
             If dr.Read Then
@@ -211,12 +211,12 @@ Partial Public Class frmPrecioSalones
     ''' <summary>
     ''' Cancel only hides the save panel. The selected rows stay in the grid and nothing is written.
     ''' </summary>
-    Private Sub cmdCancelarAlta_Click(sender As Object, e As EventArgs) Handles cmdCancelarDescuento.Click
+    Private Sub cmdCancelarDescuento_Click(sender As Object, e As EventArgs) Handles cmdCancelarDescuento.Click
         frGuardar.Visible = False
         cmdSalirAlta.Visible = True
     End Sub
 
-    Private Sub cmdAceptarAlta_Click(sender As Object, e As EventArgs) Handles cmdAceptarDescuento.Click
+    Private Sub cmdAceptarDescuento_Click(sender As Object, e As EventArgs) Handles cmdAceptarDescuento.Click
         Dim sigue As Boolean = True
         If sigue Then
 
