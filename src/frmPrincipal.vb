@@ -170,7 +170,7 @@ Partial Public Class frmPrincipal
         borrado = grid_productosincluidos.Rows(fila).Cells(3).Value.ToString
         descripcion = grid_productosincluidos.Rows(fila).Cells(0).Value.ToString
         ' Anything but Yes leaves the list unchanged.
-        If MsgBox("¿Desea eliminar el producto " & descripcion & " de la lista?", MsgBoxStyle.YesNo, ) <> MsgBoxResult.Yes Then
+        If MsgBox("¿Desea eliminar el producto " & descripcion & " de la lista?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
             Exit Sub
         End If
         GrabacionBD("DELETE FROM " & Tabla_LP & " WHERE Codigo_producto=" & borrado & " AND Codigo_lista=" & LB_Lista & "")
